@@ -1,0 +1,55 @@
+Partial Class Mainform
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Tabstrip As System.Windows.Forms.TabControl
+    Friend WithEvents Focuspoints As System.Windows.Forms.TabPage
+    Friend WithEvents B_SyncFocus As System.Windows.Forms.Button
+    Friend WithEvents B_GoFocus As System.Windows.Forms.Button
+    Friend WithEvents Speed As System.Windows.Forms.TabPage
+    Friend WithEvents TB_Speed As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TB_NewSpeed As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents MBearbeiten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MAnschlag As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GB_FokusImpuls As System.Windows.Forms.GroupBox
+    Friend WithEvents N_Hub As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents TB_FocuspositionMM As System.Windows.Forms.TextBox
+    Friend WithEvents B_UmdrehungRaus As System.Windows.Forms.Button
+    Friend WithEvents B_UmdrehungRein As System.Windows.Forms.Button
+    Friend WithEvents TSB_Notiz As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PC_Notiz As System.Diagnostics.Process
+    Friend WithEvents B_FocusStop As System.Windows.Forms.Button
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GB_Position As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents PrSkyMap As System.Diagnostics.Process
+    Friend WithEvents MAnzeige As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents M_Notiz As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents Printdocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents SerialPortMont As System.IO.Ports.SerialPort
+    Friend WithEvents PB_Focus As System.Windows.Forms.ProgressBar
+    Friend WithEvents TP_Focus As System.Windows.Forms.TabPage
+    Friend WithEvents GB_Focus As System.Windows.Forms.Panel
+    Friend WithEvents UmrechnungsTip As System.Windows.Forms.Label
+    Friend WithEvents B_N As System.Windows.Forms.Button
+    Friend WithEvents B_GuideStop As System.Windows.Forms.Button
+    Friend WithEvents B_W As System.Windows.Forms.Button
+    Friend WithEvents B_E As System.Windows.Forms.Button
+    Friend WithEvents B_S As System.Windows.Forms.Button
+    Friend WithEvents Gb_Guide As System.Windows.Forms.GroupBox
+    Friend WithEvents CB_Aufrecht As System.Windows.Forms.CheckBox
+    Friend WithEvents CB_EW As System.Windows.Forms.CheckBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents CB_GuideSpeed As System.Windows.Forms.ComboBox
+    Friend WithEvents N_GuidePulse As System.Windows.Forms.NumericUpDown
+    Friend WithEvents N_GuideWidth As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents TimerGuide As System.Windows.Forms.Timer
+    Friend WithEvents TS_Verbinden As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class Mainform
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NGuideTolRa As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents MKamera2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextMenuFokuspunkte As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CmSyncFocus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CmGoFocus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CmSelect As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MPec As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MPecAktiv As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MPecTraining As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MPecStopp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MPecVerbessern As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MPecNeu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TS1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents MPecPaddleStatus As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MPecLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CbPano As System.Windows.Forms.ComboBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents NPanoCount As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NPanoOverlap As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GbPano As System.Windows.Forms.GroupBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents PrHelp As System.Diagnostics.Process
+    Friend WithEvents MParken As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TimerPecTraining As System.Windows.Forms.Timer
+    Friend WithEvents N_Focustime As System.Windows.Forms.NumericUpDown
+    Friend WithEvents TPDslr As System.Windows.Forms.TabPage
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents NDslrPic As System.Windows.Forms.NumericUpDown
+    Friend WithEvents GbDslrSerie As System.Windows.Forms.GroupBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents CbDslrRausch As System.Windows.Forms.CheckBox
+    Friend WithEvents CbDslrSpiegel As System.Windows.Forms.CheckBox
+    Friend WithEvents NDslrSaveTime As System.Windows.Forms.NumericUpDown
+    Friend WithEvents BDslrSerieStart As System.Windows.Forms.Button
+    Friend WithEvents NDslrTime As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents TbDslrGbZeit As System.Windows.Forms.TextBox
+    Friend WithEvents TbDslrTotal As System.Windows.Forms.TextBox
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents TimerDslrTime As System.Timers.Timer
+    Friend WithEvents TimerDslrRausch As System.Timers.Timer
+    Friend WithEvents TimerDslrSave As System.Timers.Timer
+    Friend WithEvents TimerDslrCountDown As System.Windows.Forms.Timer
+    Friend WithEvents TimerMoonTrack As System.Windows.Forms.Timer
+    Friend WithEvents CbPanoStartPos As System.Windows.Forms.ComboBox
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents CmLzbTime As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents Ts2 As System.Windows.Forms.ToolStripMenuItem
+End Class
