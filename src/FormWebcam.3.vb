@@ -173,6 +173,20 @@ Partial Public Class FormWebcam
     End Sub
 
 
+    ''' <summary>
+    ''' Takes a percentage such as "200%" or 200, checks only the matching zoom items of menu and
+    ''' toolbar, and resizes the picture.
+    ''' </summary>
+    Public Sub ZoomValueChange(ByVal value As String)
+        Dim Percent As Integer = Val(value)
+        Zoomvalue = Percent / 100
+        For Each Item As ToolStripMenuItem In New ToolStripMenuItem() {MZoom025, MZoom050, MZoom100, MZoom200, MZoom400, BZoom025, BZoom050, BZoom100, BZoom200, BZoom400}
+            Item.Checked = Item.Name.EndsWith(Percent.ToString("000"))
+        Next
+        BZoom.Text = Percent.ToString & "%"
+        ZoomValueChanged()
+    End Sub
+
     Private Sub ZoomValueChanged()
         ' Hidden while width and height change, so no paint runs at a half-updated size.
         PbWebcam.Visible = False

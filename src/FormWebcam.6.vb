@@ -265,6 +265,91 @@ Partial Public Class FormWebcam
         End If
     End Sub
 
+    Public Sub VRecPicStart()
+        Currentfile = String.Empty
+        MDeleteImage.Enabled = False
+        PanoPic = True
+        ' Both a file name and a folder are required before any picture is saved.
+        If Mainform.TbVrecName.Text <> String.Empty And Mainform.TbVrecFolder.Text <> String.Empty Then
+            VrecPicPlan = Mainform.NVrecNrPic.Value
+            VrecDirIndex = 0
+        Else
+            MessageBox.Show(Mainform.ClLang.Text("DateinameFehlt"), Mainform.ClLang.Text("Fehler"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            VRecPicEnable()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Runs for every frame. While a picture series runs, the frame is saved under the next free
+    ''' name; VrecPicPlan counts the pictures still to take.
+    ''' </summary>
+    Public Sub CapSaveFile()
+        If VrecPicPlan <= 0 Then Exit Sub
+        Try
+            Do
+                VRecFilename = Mainform.TbVrecFolder.Text & "\" & Mainform.TbVrecName.Text & VrecDirIndex.ToString(Integermask) & Mainform.CbVrecExt.Text
+                VrecDirIndex += 1
+            Loop While IO.File.Exists(VRecFilename)
+            ' CreateNew never writes over a file.
+            Using Stream As New IO.FileStream(VRecFilename, IO.FileMode.CreateNew)
+                PbWebcam.Image.Save(Stream, ImageFormatOf(VRecFilename))
+            End Using
+            FormLog.AddLogFilename(VRecFilename)
+            VrecPicPlan -= 1
+            Mainform.TSS_Message.Text = (Mainform.NVrecNrPic.Value - VrecPicPlan).ToString & " " & Mainform.ClLang.Text("BilderOk")
+        Catch ex As Exception
+            MessageBox.Show(Mainform.ClLang.Text("DateiNichtGesichert") & " " & VRecFilename, Mainform.ClLang.Text("Fehler"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            VrecPicPlan = 0
+        End Try
+        If VrecPicPlan = 0 Then
+            If Mainform.CbPano.SelectedIndex = 0 Then VRecPicEnable()
+            VRecNextPano()
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The format that a picture's extension names: .jpg, .tif and .png, else Bitmap.
+    ''' </summary>
+    Private Function ImageFormatOf(ByVal filename As String) As Imaging.ImageFormat
+        Select Case LCase(IO.Path.GetExtension(filename))
+            Case ".jpg", ".jpeg" : Return Imaging.ImageFormat.Jpeg
+            Case ".tif", ".tiff" : Return Imaging.ImageFormat.Tiff
+            Case ".png" : Return Imaging.ImageFormat.Png
+            Case Else : Return Imaging.ImageFormat.Bmp
+        End Select
+    End Function
+
+    Public Sub VRecPicStop()
+        VrecPicPlan = 0
+        VRecPicEnable()
+    End Sub
+
+    ''' <summary>
+    ''' Ends a picture series: the caption goes back to Start, and what BVrecPicStart_Click locked
+    ''' is enabled again.
+    ''' </summary>
+    Public Sub VRecPicEnable()
+        VrecPicPlan = 0
+        Mainform.BVrecPicStart.Text = Mainform.ClLang.Text("Start")
+        Mainform.BVRecVidStart.Enabled = True
+        Mainform.NVrecNrPic.Enabled = True
+        Mainform.CbLzb.Enabled = True
+        Mainform.TbVrecFolder.Enabled = True
+        Mainform.TbVrecName.Enabled = True
+        Mainform.CbVrecExt.Enabled = True
+        Mainform.CbPano.Enabled = True
+        Mainform.CbPanoStartPos.Enabled = True
+        Mainform.NPanoOverlap.Enabled = True
+        Mainform.BVrecFolder.Enabled = True
+        BWebcam.Enabled = True
+        MWebcam.Enabled = True
+        MWebcamExt.Enabled = True
+        MDslrExt.Enabled = True
+        MBeobachten.Enabled = True
+        MOpen.Enabled = True
+        Mainform.TSS_Message.Text = Mainform.ClLang.Text("AufnahmeBeendet")
+    End Sub
+
     ''' <summary>
     ''' Locks or unlocks every control that could change the recording or panorama settings during a
     ''' run.

@@ -7,16 +7,6 @@ Partial Public Class FormWebcam
     Private Const Kamera2Tag As String = "Kamera 2"
 
 #Region "Videoaufnahme"
-    Public Const WM_CAP_FILE_SET_CAPTURE_FILE = &H434
-    Public Const WM_CAP_SET_PREVIEW = &H432
-    Public Const WM_CAP_SEQUENCE = &H43E
-    Public Const WM_CAP_SET_SEQUENCE_SETUP = &H440
-    Public Const WM_CAP_GET_SEQUENCE_SETUP = &H441
-    Public Const WM_CAP_STOP = &H444
-    Private Declare Auto Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-    Public Declare Function SendMessageO Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal Msg As Integer, ByVal wParam As Integer, <MarshalAs(UnmanagedType.AsAny)> ByVal lParam As Object) As Integer
-    Private Declare Function SendMessage Lib "user32.dll" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As CAPTUREPARMS) As Integer
-    Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByRef lParam As CAPSTATUS) As Boolean
 
     Private Sub VRecVidStartSingle()
         'Videoaufnahme eines Einzelframe starten

@@ -248,11 +248,6 @@ Partial Public Class FormWebcam
         Dim hNameMaps As Int32
         Dim sProgress As String
     End Structure
-    ''' <summary>
-    ''' ANSI entry point, so the strings in the structure are marshalled as ANSI.
-    ''' </summary>
-    Private Declare Function SHFileOperation Lib "shell32.dll" _
-    Alias "SHFileOperationA" (ByRef lpFileOp As SHFILEOPSTRUCT) As Int32
 
     Function DeleteFilesToRecycleBin(ByVal fullpath As String) As Boolean
         ' verschiebt dateien in den papierkorb

@@ -116,6 +116,8 @@ Partial Public Class FormWebcam
 #Region "Guiding"
     Private StarX, StarY As Double
     Private LStarX, LStarY As Double
+    ' Star position when the last guide pulse started
+    Private h, a As Double
     Public GuideCount As Integer
 #End Region
     Private Duration As TimeSpan

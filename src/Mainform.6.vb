@@ -11,11 +11,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
 
-    ' Inpout32.dll für parallelen Port
-    Public Declare Function Inp Lib "inpout32.dll" Alias "Inp32" (ByVal PortAddress As Integer) As Integer
-
-    Public Declare Sub Out Lib "inpout32.dll" Alias "Out32" (ByVal PortAddress As Integer, ByVal Value As Integer)
-
     ' serial communication 
     Private Const LFocusIn As String = "#:F+#"
     Private Const LFocusOut As String = "#:F-#"
