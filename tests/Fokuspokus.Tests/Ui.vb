@@ -1,5 +1,8 @@
 Imports System.Threading
 
+' The tests share the program's forms, so they run one after another.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Runs the tests' code on one thread with a message loop, as the program runs its forms, so
 ''' that the default instances (My.Forms) are shared. Message boxes that the program shows are
