@@ -187,6 +187,18 @@ Partial Public Class FormWebcam
         ZoomValueChanged()
     End Sub
 
+    Private Sub MZoom025_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MZoom025.Click, MZoom050.Click, MZoom100.Click, MZoom200.Click, MZoom400.Click, BZoom025.Click, BZoom050.Click, BZoom100.Click, BZoom200.Click, BZoom400.Click
+        ZoomValueChange(sender.Text)
+    End Sub
+
+    ' The toolbar buttons of next/previous picture and of the search follow their menu items.
+    Private Sub MGetNextPic_EnabledChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MGetNextPic.EnabledChanged, MGetPrevPic.EnabledChanged, MSuchen.EnabledChanged, MSuchenBeenden.EnabledChanged
+        BGetNextPic.Enabled = MGetNextPic.Enabled
+        BGetPrevPic.Enabled = MGetPrevPic.Enabled
+        BSuchen.Enabled = MSuchen.Enabled
+        BSuchenBeenden.Enabled = MSuchenBeenden.Enabled
+    End Sub
+
     Private Sub ZoomValueChanged()
         ' Hidden while width and height change, so no paint runs at a half-updated size.
         PbWebcam.Visible = False

@@ -377,6 +377,30 @@ Partial Public Class FormWebcam
         End If
     End Sub
 
+    ''' <summary>
+    ''' Speichern writes the shown picture over the opened file, in the format of its extension.
+    ''' A RAW file, or a name that is no picture file, is never written: there it asks for a name as
+    ''' Speichern unter does.
+    ''' </summary>
+    Private Sub MSpeichern_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MSpeichern.Click, MSpeichernunter.Click
+        Select Case System.IO.Path.GetExtension(SaveFileDialog.FileName).ToLower
+            Case ".jpg", ".jpeg", ".bmp", ".tif", ".tiff", ".png"
+                If sender Is MSpeichernunter AndAlso SaveFileDialog.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+            Case Else
+                ' Offered without its extension, a RAW name gets a picture extension.
+                SaveFileDialog.FileName = System.IO.Path.ChangeExtension(SaveFileDialog.FileName, Nothing)
+                If SaveFileDialog.ShowDialog <> Windows.Forms.DialogResult.OK Then Exit Sub
+        End Select
+        Try
+            ' A copy is saved: OpenFile has closed the stream that the picture was read from.
+            Using Kopie As New Bitmap(PbWebcam.Image), bmpStream As New System.IO.FileStream(SaveFileDialog.FileName, IO.FileMode.Create)
+                Kopie.Save(bmpStream, ImageFormatOf(SaveFileDialog.FileName))
+            End Using
+        Catch ex As Exception
+            MessageBox.Show(Mainform.ClLang.Text("DateiNichtGesichert") & " " & SaveFileDialog.FileName, Mainform.ClLang.Text("Fehler"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
     Private Sub OpenFile(filename As String)
         If Not filename = String.Empty Then
             MSuchen.Enabled = False

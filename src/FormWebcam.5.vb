@@ -257,12 +257,13 @@ Partial Public Class FormWebcam
                     RawRequested = True
                     FormLog.AddLogFilename(e.FullPath)
 
+                    ' Keeps next/previous stepping anchored on the newest file, and gives OpenFile
+                    ' its name for Speichern.
+                    OpenFileDialog.FileName = NewFile
+
                     OpenFile(NewFile)
 
                     ExifUpdate(e.FullPath)
-
-                    ' Keeps next/previous stepping anchored on the newest file.
-                    OpenFileDialog.FileName = NewFile
 
                 ' Names without an extension only restart TimerCanon, which was stopped above. All
                 ' other extensions are ignored.
@@ -754,17 +755,18 @@ Partial Public Class FormWebcam
 
             CbDslrUncheck()
 
+            ' Watching stops also when the program never started, where HasExited throws.
+            If My.Settings.DslrOrdner <> String.Empty Then
+
+                FileSystemWatcher.EnableRaisingEvents = False
+
+            End If
+
             Try
                 If PrDslr.HasExited = False Then
 
                     ' CloseMainWindow asks the program to close rather than killing it.
                     PrDslr.CloseMainWindow()
-
-                End If
-
-                If My.Settings.DslrOrdner <> String.Empty Then
-
-                    FileSystemWatcher.EnableRaisingEvents = False
 
                 End If
 
@@ -774,6 +776,93 @@ Partial Public Class FormWebcam
 
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' The external camera program (ProgWebcam) saves its pictures in Webcamordner, which is
+    ''' watched as in MDslrExt_CheckedChanged.
+    ''' </summary>
+    Private Sub MWebcamExt_CheckedChanged(ByVal sender As System.Object, _
+                                          ByVal e As System.EventArgs) _
+                                          Handles MWebcamExt.CheckedChanged
+
+        If MWebcamExt.Checked Then
+
+            If Not Me.Tag = Kamera2Tag Then
+                ' External camera mode selects index 2 on the main form and 5 on the second camera
+                ' form.
+                Mainform.CbDslr.SelectedIndex = 2
+            Else
+                Mainform.CbDslr.SelectedIndex = 5
+            End If
+
+            MWebcam.Checked = False
+            MDslrExt.Checked = False
+            NPixel.Value = My.Settings.PixelKamera
+            BWebcam.Enabled = False
+            Mainform.NGuideNumPicsCheck()
+
+            Try
+
+                PrWebcam.StartInfo.FileName = My.Settings.ProgWebcam
+                PrWebcam.StartInfo.WorkingDirectory = System.IO.Path.GetDirectoryName(My.Settings.ProgWebcam)
+
+                If IO.Directory.Exists(My.Settings.Webcamordner) Then
+
+                    FileSystemWatcher.EnableRaisingEvents = False
+                    FileSystemWatcher.Path = My.Settings.Webcamordner
+                    FileSystemWatcher.EnableRaisingEvents = True
+
+                Else
+
+                    MessageBox.Show(Mainform.ClLang.Text("ProblemKameraBeobachten") + vbCrLf + My.Settings.Webcamordner, Mainform.ClLang.Text("Fehler"), System.Windows.Forms.MessageBoxButtons.OK, System.Windows.Forms.MessageBoxIcon.Error)
+
+                    MWebcamExt.Checked = False
+                    CbDslrUncheck()
+                    Exit Sub
+
+                End If
+
+                PrWebcam.Start()
+
+            Catch ex As Exception
+
+                MessageBox.Show(Mainform.ClLang.Text("ProblemKamera") + vbCrLf + _
+                    PrWebcam.StartInfo.FileName, _
+                    Mainform.ClLang.Text("Fehler"), _
+                    System.Windows.Forms.MessageBoxButtons.OK, _
+                    System.Windows.Forms.MessageBoxIcon.Error)
+
+                MWebcamExt.Checked = False
+                CbDslrUncheck()
+                Exit Sub
+            End Try
+
+        Else
+
+            MFokushilfe.Checked = False
+            BWebcam.Enabled = True
+
+            CbDslrUncheck()
+            FileSystemWatcher.EnableRaisingEvents = False
+
+            Try
+                If PrWebcam.HasExited = False Then PrWebcam.CloseMainWindow()
+            Catch ex As Exception
+            End Try
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' When the external program ends, its mode is switched off, so watching stops.
+    ''' </summary>
+    Private Sub PrDslr_Exited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrDslr.Exited
+        MDslrExt.Checked = False
+    End Sub
+    Private Sub PrWebcam_Exited(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrWebcam.Exited
+        MWebcamExt.Checked = False
     End Sub
 
 End Class

@@ -230,6 +230,25 @@ Partial Public Class FormWebcam
         PbWebcam.Invalidate()
     End Sub
 
+    Private Sub BFadenkreuz_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BFadenkreuz.CheckedChanged
+        MFadenkreuz.Checked = BFadenkreuz.Checked
+    End Sub
+    Private Sub MFadenkreuz_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MFadenkreuz.CheckedChanged
+        BFadenkreuz.Checked = MFadenkreuz.Checked
+        PbWebcam.Invalidate()
+        FormFadenkreuz.Invalidate()
+    End Sub
+
+    ' Mainform sets MBarlow, while the drawing and the arc-second scale read BBarlow.
+    Private Sub BBarlow_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BBarlow.CheckedChanged
+        MBarlow.Checked = BBarlow.Checked
+    End Sub
+    Private Sub MBarlow_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MBarlow.CheckedChanged
+        BBarlow.Checked = MBarlow.Checked
+        PbWebcam.Invalidate()
+        FormFadenkreuz.Invalidate()
+    End Sub
+
     ' ###################################################################
     Private Function Count2Radius(ByVal count As Single) As Single
 
@@ -261,6 +280,28 @@ Partial Public Class FormWebcam
         End If
 
     End Sub
+    Private Sub MAktuellesBildAlsDunkelbildVerwenden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MAktuellesBildAlsDunkelbildVerwenden.Click
+        BDark.Checked = True
+        BDark_Click(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Makes a picture file the dark frame. Dunkelbildabzug aktiv then takes it away.
+    ''' </summary>
+    Private Sub MDunkelbildLaden_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MDunkelbildLaden.Click
+        OpenFileDialogDark.Filter = Mainform.ClLang.Text("FilterDark")
+        If OpenFileDialogDark.ShowDialog = Windows.Forms.DialogResult.OK Then
+            Try
+                Using bmpStream As New System.IO.FileStream(OpenFileDialogDark.FileName, IO.FileMode.Open, IO.FileAccess.Read)
+                    BmpDark = Mainform.ClBmpEd.Bmp2RGB24(New Bitmap(bmpStream))
+                End Using
+                MDunkelbildabzugAktiv.Enabled = True
+            Catch ex As Exception
+                MessageBox.Show(Mainform.ClLang.Text("FehlerOpenFile") & " " & OpenFileDialogDark.FileName, Mainform.ClLang.Text("Fehler"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
+        End If
+    End Sub
+
     Private Sub BdarkEnable(ByVal Ena As Boolean)
 
         BDark.Enabled = Ena : MAktuellesBildAlsDunkelbildVerwenden.Enabled = Ena
