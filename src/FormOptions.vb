@@ -380,7 +380,9 @@ Public Class FormOptions
 
    Public Sub SettingsSave()
       ' The current control values are stored before the file is written, so the saved file
-      ' matches what the dialog shows.
+      ' matches what the dialog shows. Called from the main menu, the dialog is hidden, so its
+      ' controls first take the current settings.
+      If Not Visible Then OptionsLoad()
       SaveFileDialog.InitialDirectory = Mainform.FokuspokusDataDirectory ' settingsdirectory wird voreingestellt
       If SaveFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
          saveSettings()    'Einstellungen Speichern

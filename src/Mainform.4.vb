@@ -350,7 +350,7 @@ Partial Public Class Mainform
 
     End Function
 
-    Private Sub ÖffnenToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ÖffnenToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÖffnenToolStripButton.Click, ÖffnenToolStripMenuItem.Click
         Dim Result As System.Windows.Forms.DialogResult
         Dim SaveText As String = Nothing
 
@@ -498,7 +498,7 @@ Partial Public Class Mainform
         Filename_ausgeben(OpenFile)
     End Sub
 
-    Private Sub SpeichernToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SpeichernToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeichernToolStripButton.Click, SpeichernToolStripMenuItem.Click
         If OpenFile <> Nothing Then
             Save_File(OpenFile)
         Else
@@ -567,7 +567,7 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub SpeichernunterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SpeichernunterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeichernunterToolStripMenuItem.Click
         SaveFileDialog.InitialDirectory = FokuspokusDataDirectory
         SaveFileDialog.Title = SpeichernunterToolStripMenuItem.Text
         If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -585,7 +585,7 @@ Partial Public Class Mainform
     End Sub
 
 
-    Private Sub TSB_Neu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TSB_Neu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Neu.Click, NeuToolStripMenuItem.Click
         new_file()
     End Sub
 
@@ -647,7 +647,7 @@ Partial Public Class Mainform
         End If
     End Sub
 
-    Private Sub LV_Fokuspunkte_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmSelect.Click
+    Private Sub LV_Fokuspunkte_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmSelect.Click, LV_Fokuspunkte.DoubleClick
         'Bearbeitungsfenster aufrufen
         Dim Pos As New FormFokuspunkt
 

@@ -8,7 +8,7 @@ Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
 
 #Region "Focus Button Events"
-    Private Sub B_FocusSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_FocusSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_FocusSave.Click
         '## Fokuspunkt abspeichern ##
         Dim sync As Boolean = False
         Dim itm As Integer
@@ -69,7 +69,7 @@ Partial Public Class Mainform
         FocusTimeFocus()
     End Sub
 
-    Private Sub B_FocusSaveNew(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_FocusSaveNew(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_FocusSaveAs.Click
         Dim itm As ListViewItem
         Dim focp As FormFokuspunkt = New FormFokuspunkt()
         Dim itmp As Integer
@@ -114,7 +114,6 @@ Partial Public Class Mainform
             itm = New ListViewItem
             itm.Text = num2lvi(CurrentFocus)
             itm.BackColor = My.Settings.Colorsync
-            My.Settings.SyncItem = itm.Index
             TSS_Synchro.Enabled = True
             itm.SubItems.Add(focp.TB_Okular.Text)
             itm.SubItems.Add(focp.TB_Adapter.Text)
@@ -122,6 +121,7 @@ Partial Public Class Mainform
             itm.SubItems.Add(focp.TB_Position.Text)
             itm.SubItems.Add(focp.TB_Bemerkung.Text)
             LV_Fokuspunkte.Items.Add(itm)
+            My.Settings.SyncItem = itm.Index
             EmptyListEnable(True)
             Dataloss = True
             TSS_Message.Text = focp.TB_Okular.Text + " " + ClLang.Text("Aufgenommen")
@@ -149,7 +149,7 @@ Partial Public Class Mainform
         End If
     End Sub
 
-    Private Sub Timerfocus_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub Timerfocus_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs) Handles TimerFocus.Elapsed
         Timerfocus_stop(1)
     End Sub
 
@@ -341,7 +341,7 @@ Partial Public Class Mainform
         Catch err As Exception
         End Try
     End Sub
-    Private Sub B_FocusOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_FocusOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_FocusOut.Click
         focus_out()
 
     End Sub
@@ -410,7 +410,7 @@ Partial Public Class Mainform
         FocusTimeFocus()
     End Sub
 
-    Private Sub B_FocusIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_FocusIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_FocusIn.Click
         focus_in()
     End Sub
 
@@ -648,7 +648,7 @@ Partial Public Class Mainform
         End If
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerFocusProgress.Tick
         If TimerFocus.Enabled Then
             ' Percent of the run elapsed. Example: 250 ms of 500 gives 50.
             PB_Focus.Value = CType(Math.Min(100, (DateTime.Now - StartTime).TotalMilliseconds / TimerFocus.Interval * 100), Integer)

@@ -18,7 +18,7 @@ Partial Public Class Mainform
     Private Const LGuideStop As String = "#:Q#"
 
     Private Sub TSS_Synchro_EnabledChanged(ByVal sender As Object, _
-ByVal e As System.EventArgs)
+ByVal e As System.EventArgs) Handles TSS_Synchro.EnabledChanged
         ' Enabling turns In and Out back on without checking the end stops. Disabling leaves them
         ' as they are.
         If Not TSS_Synchro.Enabled Then
@@ -53,7 +53,7 @@ ByVal e As System.EventArgs) Handles MAnschlag.CheckedChanged
     End Sub
 
     Private Sub TS_Anschlag_TextChanged(ByVal sender As Object, _
-        ByVal e As System.EventArgs)
+        ByVal e As System.EventArgs) Handles TSB_Anschlag.TextChanged
         Anschlag_pruefen()
     End Sub
 
@@ -117,7 +117,7 @@ ByVal e As System.EventArgs) Handles MAnschlag.CheckedChanged
         N_Focustime.Value = Max(N_Focustime.Value / 2, N_Focustime.Minimum)
     End Sub
 
-    Private Sub B_Speed_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub B_Speed_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Speed.Click
         Dim StartText, EndInitText, PosInitText, CopyText As String
         Dim Temp As String = Nothing
 
@@ -212,7 +212,7 @@ ByVal e As System.EventArgs) Handles MAnschlag.CheckedChanged
         Dataloss = True
     End Sub
 
-    Private Sub B_Cancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub B_Cancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles B_Cancel.Click
         If FocusMove Then
             FocusMove = False
             Timerfocus_stop(2)
@@ -273,7 +273,7 @@ ByVal e As System.EventArgs) Handles MAnschlag.CheckedChanged
         FocusTimeFocus()
     End Sub
 
-    Private Sub OptionenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OptionenToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OptionenToolStripMenuItem.Click
         FormOptions.ShowDialog()
         ChangedOptions()
     End Sub
@@ -295,7 +295,7 @@ ByVal e As System.EventArgs) Handles MAnschlag.CheckedChanged
         LastSpeed = -1
     End Sub
 
-    Private Sub InfoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub InfoToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InfoToolStripMenuItem.Click
         AboutBox.ShowDialog()
     End Sub
 
@@ -338,7 +338,7 @@ ByVal e As System.EventArgs) Handles MAnschlag.CheckedChanged
 
     End Sub
 
-    Private Sub Help_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Help_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles InhaltToolStripMenuItem.Click, HilfeToolStripButton.Click
         Try
             ' The help file name depends on the current language.
             PrHelp.StartInfo.FileName = FokuspokusDirectory + "\" + ClLang.Text("Helpmain")
@@ -356,7 +356,7 @@ ByVal e As System.EventArgs) Handles MAnschlag.CheckedChanged
     Private Sub Mainform_Move(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Move
     End Sub
 
-    Private Sub DruckenToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub DruckenToolStripButton_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DruckenToolStripMenuItem.Click
         Dim PrFont As Font
         Dim ListFont As Font
         ' The list font is copied before it is replaced, so it can be restored after the preview.

@@ -390,6 +390,26 @@ Partial Public Class Mainform
         End If
     End Sub
 
+    Private Sub N_GuidePulse_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
+        Handles N_GuidePulse.ValueChanged
+        ' The way back from pulse to width, skipped while N_GuidePulse_Berechnen writes the pulse;
+        ' GuideWidthCalc keeps the width's handler from computing the pulse again. oldwidth is set
+        ' first so the width is not doubled or halved.
+        If Not GuidePulseCalc Then
+            GuideWidthCalc = True
+            If CB_GuideSpeed.Text <> String.Empty Then
+                Dim NSpeedAbs As Single = CSng(GuideSpeedAbs(CType(GuideSpeedValueFromCBIndex(CB_GuideSpeed.SelectedIndex),
+                                                               GuideSpeedValue)))
+                If NSpeedAbs > 0 Then
+                    ' 2000 ms at speed 1 gives 2000 / 1000 * 1 * 15 = 30, clamped to the width limits.
+                    oldwidth = Int(Min(Max(N_GuidePulse.Value / 1000 * NSpeedAbs * 15 + 0.5, N_GuideWidth.Minimum), N_GuideWidth.Maximum))
+                    N_GuideWidth.Value = oldwidth
+                End If
+            End If
+            GuideWidthCalc = False
+        End If
+    End Sub
+
     Private Sub TimerGuide_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles TimerGuide.Tick
         ' Stopped first so each pulse ends with a single tick.
         TimerGuide.Stop()

@@ -240,7 +240,7 @@ Partial Public Class Mainform
 
 #Region "Anschlag"
     
-	Private Sub TSB_Anschlag_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub TSB_Anschlag_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TSB_Anschlag.Click
         MAnschlag.Checked = TSB_Anschlag.Checked
     End Sub
 #End Region 'Anschlag
