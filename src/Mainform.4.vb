@@ -236,13 +236,14 @@ Partial Public Class Mainform
 
         If FocusSpeed > 0 Then
             ' With FocusSpeed 2 and RefFocusSpeed 4, a position of 100 becomes 200 before the
-            ' offset is subtracted. A FocusSpeed of zero or less leaves the position unscaled.
+            ' offset is added, which lvi2num takes off again. A FocusSpeed of zero or less leaves
+            ' the position unscaled.
             nPosition = position * RefFocusSpeed / FocusSpeed
         Else
             nPosition = position
         End If
 
-        nPosition = nPosition - 50000000000D
+        nPosition = nPosition + 50000000000D
         Dim txt As String
         txt = nPosition.ToString("0000000000.0000")
         Return txt

@@ -15,6 +15,7 @@ Partial Public Class Mainform
         Dim itmp As Integer
         Dim focp As FormFokuspunkt = New FormFokuspunkt()
         Dim dret As DialogResult
+        Dim synced As ListViewItem = Nothing
         SetColor(focp)
         ClLang.UiTranslate(focp)
         Try
@@ -54,6 +55,7 @@ Partial Public Class Mainform
                 focp.B_Ok.Focus()
                 dret = focp.ShowDialog()
                 If dret = DialogResult.OK Then
+                    synced = LV_Fokuspunkte.Items(itm)
                     LV_Fokuspunkte.Items(itm).SubItems(5).Text = focp.TB_Bemerkung.Text
                     LV_Fokuspunkte.Items(itm).SubItems(4).Text = focp.TB_Position.Text
                     LV_Fokuspunkte.Items(itm).Text = num2lvi(CType(CurrentFocus.ToString, Double))
@@ -66,6 +68,8 @@ Partial Public Class Mainform
         LV_Fokuspunkte.Sorting = System.Windows.Forms.SortOrder.None
         LV_Fokuspunkte.Sorting = System.Windows.Forms.SortOrder.Ascending
         LV_Fokuspunkte.Sort()
+        ' The new position can move the synced row, so SyncItem follows it.
+        If synced IsNot Nothing Then My.Settings.SyncItem = synced.Index
         FocusTimeFocus()
     End Sub
 

@@ -25,13 +25,44 @@ Public Class PrintListView
     End Sub
 
     ''' <summary>
-    ''' Shows the print preview as a modal dialog. It can be printed from there.
+    ''' Shows the print preview as a modal dialog. It can be printed from there. The preview needs
+    ''' an installed printer (under Mono a CUPS printer); without one the pages are shown in a
+    ''' plain window instead.
     ''' </summary>
     Public Sub Preview()
+        If Not Document.PrinterSettings.IsValid Then
+            PagesPreview()
+            Return
+        End If
         Document.DefaultPageSettings.Landscape = Landscape
         Using Dialog As New PrintPreviewDialog
             Dialog.Document = Document
             Dialog.ShowDialog()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Without a printer the page settings can't be read, so the pages are drawn on A4 sheets in
+    ''' hundredths of an inch with margins of one inch, one under the other.
+    ''' </summary>
+    Private Sub PagesPreview()
+        Dim Page As New Rectangle(0, 0, 827, 1169)
+        If Landscape Then Page.Size = New Size(1169, 827)
+        Dim Pages As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .FlowDirection = FlowDirection.TopDown, .WrapContents = False}
+        Dim Args As PrintPageEventArgs
+        NextRow = 0
+        Do
+            Dim Sheet As New Bitmap(Page.Width, Page.Height)
+            Using g As Graphics = Graphics.FromImage(Sheet)
+                g.Clear(Color.White)
+                Args = New PrintPageEventArgs(g, Rectangle.Inflate(Page, -100, -100), Page, New PageSettings)
+                Document_PrintPage(Document, Args)
+            End Using
+            Pages.Controls.Add(New PictureBox With {.Image = Sheet, .SizeMode = PictureBoxSizeMode.AutoSize})
+        Loop While Args.HasMorePages
+        Using Window As New Form With {.Text = Document.DocumentName, .Size = New Size(Math.Min(Page.Width + 50, 1000), 700)}
+            Window.Controls.Add(Pages)
+            Window.ShowDialog()
         End Using
     End Sub
 
