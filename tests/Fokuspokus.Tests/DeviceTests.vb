@@ -96,6 +96,10 @@ Public Class DeviceTests
         Return If(m.Groups(1).Value = "-", -1, 1) * (m.Groups(2).Value * 3600 + m.Groups(3).Value * 60 + Val(m.Groups(4).Value))
     End Function
 
+    Private Shared Function Focus(ByVal Line As String) As Double
+        Return Regex.Match(Line, "focus (-?\d+)").Groups(1).Value
+    End Function
+
     <Fact>
     Public Sub VerbindenSendsTheSetupBurstAndTheDecReplyReadsBack()
         Using Mount As New Mount
@@ -109,6 +113,55 @@ Public Class DeviceTests
                        Assert.False(Form.SerialPortMont.IsOpen)
                    End Sub)
         End Using
+    End Sub
+
+    ''' <summary>A focus time over 1000 ms, so TimerFocus ends the move (each step doubles at most).</summary>
+    Private Shared Sub LongFocusTime(ByVal Form As Fokuspokus.Mainform)
+        Form.Tabstrip.SelectedTab = Form.TP_Focus
+        Do While Form.N_Focustime.Value < 2000
+            Form.N_Focustime.Value = Form.N_Focustime.Maximum
+        Loop
+    End Sub
+
+    <Fact>
+    Public Sub FocuserInRunsItsTimeAndOutRunsUntilStopp()
+        Using Mount As New Mount
+            Dim Form = Mount.Connect()
+            Ui.Run(Sub()
+                       LongFocusTime(Form)
+                       Form.B_FocusIn.PerformClick()
+                   End Sub)
+            Mount.WaitFor("#:F+")
+            Dim Time = Ui.Run(Function() Form.TimerFocus.Interval)
+            Dim Position = Focus(Mount.WaitFor("#:FQ"))
+            Assert.InRange(Position, -Time - 150, -Time + 50)
+            Ui.Run(Sub() Form.B_FocusOut.PerformClick())
+            Mount.WaitFor("#:F-")
+            Ui.Wait(300)
+            Ui.Run(Sub() Form.B_FocusStop.PerformClick())
+            Assert.InRange(Focus(Mount.WaitFor("#:FQ")) - Position, 250, 500)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FocuserOnLptSetsAndClearsTheDirectionPins()
+        Dim Form = Ui.Main()
+        Ui.Run(Sub()
+                   Fokuspokus.My.MySettings.Default.PortMont = "LPT1(0378)"
+                   Try
+                       LongFocusTime(Form)
+                       ' Pinout 8 and Pinin 9 are data bits 6 and 7 of LPT1 (0378).
+                       Form.B_FocusOut.PerformClick()
+                       Assert.Equal(&H40, Fokuspokus.Mainform.Inp(&H378) And &HC0)
+                       Form.B_FocusStop.PerformClick()
+                       Form.B_FocusIn.PerformClick()
+                       Assert.Equal(&H80, Fokuspokus.Mainform.Inp(&H378) And &HC0)
+                       Form.B_FocusStop.PerformClick()
+                       Assert.Equal(0, Fokuspokus.Mainform.Inp(&H378) And &HC0)
+                   Finally
+                       Fokuspokus.My.MySettings.Default.PortMont = "COM1"
+                   End Try
+               End Sub)
     End Sub
 
     <Fact>
@@ -130,6 +183,8 @@ Public Class DeviceTests
             Ui.Run(Sub() Form.MLetzteAusrichtungRück.PerformClick())
             Mount.WaitFor("#:M")
             Assert.InRange(Dec(Mount.WaitFor("#:Q")) - Start, -1, 1)
+            ' TimerGuide gives the guide and focus buttons back 200 ms after the pulse.
+            Ui.Wait(300)
         End Using
     End Sub
 
