@@ -116,7 +116,7 @@ Partial Class FormLog
         '
         'OfdLog
         '
-        Me.OfdLog.Filter = "Logs|log*.txt"
+        Me.OfdLog.Filter = "Logs|Logbook_*.txt"
         Me.OfdLog.RestoreDirectory = True
         '
         'DgvLog

@@ -383,9 +383,10 @@ Public Class FormLog
         If DgvLog.SelectedRows.Count = 0 Then Exit Sub
         Dim Ie As String = "-w 120.000 "
         Try
-            ' Cells(7) is Foc, e.g. "1.250 mm" under German formatting. The dot is removed because
-            ' Val treats it as a decimal point: "1.250" would give 1.25, "1250 mm" gives 1250.
-            Dim Events As String = DgvLog.SelectedRows(0).Cells(7).Value.ToString.Replace(".", "")
+            ' Cells(7) is Foc, e.g. "1.250 mm" under German and "1,250 mm" under English formatting.
+            ' The group separator is removed because Val reads "1.250" as 1.25 and "1,250" as 1;
+            ' "1250 mm" gives 1250.
+            Dim Events As String = DgvLog.SelectedRows(0).Cells(7).Value.ToString.Replace(".", "").Replace(",", "")
             Dim Focus As Single = CSng(Val(Events))
             ' A longer focal length gives a smaller -w value. 400 mm gives "-w 15.000". An empty
             ' Foc, as on stop rows, gives 0 and keeps 120. A missing Foc value falls into Catch
@@ -490,7 +491,7 @@ Public Class FormLog
         Dim ArLe As Integer
         Dim Focus As Single
 
-        Dim Events As String = DgvLog.SelectedRows(0).Cells(7).Value.ToString.Replace(".", "")
+        Dim Events As String = DgvLog.SelectedRows(0).Cells(7).Value.ToString.Replace(".", "").Replace(",", "")
         Focus = CSng(Val(Events))
 
         Dim LoPo As String = DgvLog.SelectedRows(0).Cells("PoC").Value.ToString

@@ -189,16 +189,16 @@ Public Class FormTecInfo
         If My.Settings.DslrPortAdr > 0 And DgvParallel.Rows(0).Cells("Port").Value <> String.Empty Then
             Try
                 value = Mainform.Inp(My.Settings.DslrPortAdr)
-                ' Cells hold the masked integer, not a Boolean. Example: a read of &H2C stores 4
-                ' in Bit3, 8 in Bit4 and 32 in Bit6.
-                DgvParallel.Rows(0).Cells("Bit1").Value = value And &H1
-                DgvParallel.Rows(0).Cells("Bit2").Value = value And &H2
-                DgvParallel.Rows(0).Cells("Bit3").Value = value And &H4
-                DgvParallel.Rows(0).Cells("Bit4").Value = value And &H8
-                DgvParallel.Rows(0).Cells("Bit5").Value = value And &H10
-                DgvParallel.Rows(0).Cells("Bit6").Value = value And &H20
-                DgvParallel.Rows(0).Cells("Bit7").Value = value And &H40
-                DgvParallel.Rows(0).Cells("Bit8").Value = value And &H80
+                ' Cells hold each bit as a Boolean, the only value Mono paints as checked.
+                ' Example: a read of &H2C checks Bit3, Bit4 and Bit6.
+                DgvParallel.Rows(0).Cells("Bit1").Value = CBool(value And &H1)
+                DgvParallel.Rows(0).Cells("Bit2").Value = CBool(value And &H2)
+                DgvParallel.Rows(0).Cells("Bit3").Value = CBool(value And &H4)
+                DgvParallel.Rows(0).Cells("Bit4").Value = CBool(value And &H8)
+                DgvParallel.Rows(0).Cells("Bit5").Value = CBool(value And &H10)
+                DgvParallel.Rows(0).Cells("Bit6").Value = CBool(value And &H20)
+                DgvParallel.Rows(0).Cells("Bit7").Value = CBool(value And &H40)
+                DgvParallel.Rows(0).Cells("Bit8").Value = CBool(value And &H80)
             Catch ex As Exception
 
             End Try
@@ -207,14 +207,14 @@ Public Class FormTecInfo
         If My.Settings.PortAdrLzb > 0 And DgvParallel.Rows(1).Cells("Port").Value <> String.Empty Then
             Try
                 value = Mainform.Inp(My.Settings.PortAdrLzb)
-                DgvParallel.Rows(1).Cells("Bit1").Value = value And &H1
-                DgvParallel.Rows(1).Cells("Bit2").Value = value And &H2
-                DgvParallel.Rows(1).Cells("Bit3").Value = value And &H4
-                DgvParallel.Rows(1).Cells("Bit4").Value = value And &H8
-                DgvParallel.Rows(1).Cells("Bit5").Value = value And &H10
-                DgvParallel.Rows(1).Cells("Bit6").Value = value And &H20
-                DgvParallel.Rows(1).Cells("Bit7").Value = value And &H40
-                DgvParallel.Rows(1).Cells("Bit8").Value = value And &H80
+                DgvParallel.Rows(1).Cells("Bit1").Value = CBool(value And &H1)
+                DgvParallel.Rows(1).Cells("Bit2").Value = CBool(value And &H2)
+                DgvParallel.Rows(1).Cells("Bit3").Value = CBool(value And &H4)
+                DgvParallel.Rows(1).Cells("Bit4").Value = CBool(value And &H8)
+                DgvParallel.Rows(1).Cells("Bit5").Value = CBool(value And &H10)
+                DgvParallel.Rows(1).Cells("Bit6").Value = CBool(value And &H20)
+                DgvParallel.Rows(1).Cells("Bit7").Value = CBool(value And &H40)
+                DgvParallel.Rows(1).Cells("Bit8").Value = CBool(value And &H80)
             Catch ex As Exception
             End Try
         End If
@@ -222,14 +222,14 @@ Public Class FormTecInfo
         If My.Settings.PortAdrMont > 0 And DgvParallel.Rows(2).Cells("Port").Value <> String.Empty Then
             Try
                 value = Mainform.Inp(My.Settings.PortAdrMont)
-                DgvParallel.Rows(2).Cells("Bit1").Value = value And &H1
-                DgvParallel.Rows(2).Cells("Bit2").Value = value And &H2
-                DgvParallel.Rows(2).Cells("Bit3").Value = value And &H4
-                DgvParallel.Rows(2).Cells("Bit4").Value = value And &H8
-                DgvParallel.Rows(2).Cells("Bit5").Value = value And &H10
-                DgvParallel.Rows(2).Cells("Bit6").Value = value And &H20
-                DgvParallel.Rows(2).Cells("Bit7").Value = value And &H40
-                DgvParallel.Rows(2).Cells("Bit8").Value = value And &H80
+                DgvParallel.Rows(2).Cells("Bit1").Value = CBool(value And &H1)
+                DgvParallel.Rows(2).Cells("Bit2").Value = CBool(value And &H2)
+                DgvParallel.Rows(2).Cells("Bit3").Value = CBool(value And &H4)
+                DgvParallel.Rows(2).Cells("Bit4").Value = CBool(value And &H8)
+                DgvParallel.Rows(2).Cells("Bit5").Value = CBool(value And &H10)
+                DgvParallel.Rows(2).Cells("Bit6").Value = CBool(value And &H20)
+                DgvParallel.Rows(2).Cells("Bit7").Value = CBool(value And &H40)
+                DgvParallel.Rows(2).Cells("Bit8").Value = CBool(value And &H80)
             Catch ex As Exception
             End Try
         End If
@@ -265,8 +265,7 @@ Public Class FormTecInfo
         If DgvParallel.Rows(e.RowIndex).Cells("Port").Value.ToString.ToLower.StartsWith("lpt") = False Then Exit Sub
 
         Dim result As Boolean
-        ' CBool turns any nonzero masked value into True. The cell shows the last read, up to 500
-        ' ms old, so the click inverts that state.
+        ' The cell shows the last read, up to 500 ms old, so the click inverts that state.
         result = CBool(DgvParallel.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
 
         If result = True Then
