@@ -236,13 +236,14 @@ Partial Public Class Mainform
 
         If FocusSpeed > 0 Then
             ' With FocusSpeed 2 and RefFocusSpeed 4, a position of 100 becomes 200 before the
-            ' offset is subtracted. A FocusSpeed of zero or less leaves the position unscaled.
+            ' offset is added, which lvi2num takes off again. A FocusSpeed of zero or less leaves
+            ' the position unscaled.
             nPosition = position * RefFocusSpeed / FocusSpeed
         Else
             nPosition = position
         End If
 
-        nPosition = nPosition - 50000000000D
+        nPosition = nPosition + 50000000000D
         Dim txt As String
         txt = nPosition.ToString("0000000000.0000")
         Return txt
@@ -350,7 +351,7 @@ Partial Public Class Mainform
 
     End Function
 
-    Private Sub ÖffnenToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ÖffnenToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ÖffnenToolStripButton.Click, ÖffnenToolStripMenuItem.Click
         Dim Result As System.Windows.Forms.DialogResult
         Dim SaveText As String = Nothing
 
@@ -498,7 +499,7 @@ Partial Public Class Mainform
         Filename_ausgeben(OpenFile)
     End Sub
 
-    Private Sub SpeichernToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SpeichernToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeichernToolStripButton.Click, SpeichernToolStripMenuItem.Click
         If OpenFile <> Nothing Then
             Save_File(OpenFile)
         Else
@@ -567,7 +568,7 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub SpeichernunterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SpeichernunterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeichernunterToolStripMenuItem.Click
         SaveFileDialog.InitialDirectory = FokuspokusDataDirectory
         SaveFileDialog.Title = SpeichernunterToolStripMenuItem.Text
         If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
@@ -585,7 +586,7 @@ Partial Public Class Mainform
     End Sub
 
 
-    Private Sub TSB_Neu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TSB_Neu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSB_Neu.Click, NeuToolStripMenuItem.Click
         new_file()
     End Sub
 
@@ -647,7 +648,7 @@ Partial Public Class Mainform
         End If
     End Sub
 
-    Private Sub LV_Fokuspunkte_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmSelect.Click
+    Private Sub LV_Fokuspunkte_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmSelect.Click, LV_Fokuspunkte.DoubleClick
         'Bearbeitungsfenster aufrufen
         Dim Pos As New FormFokuspunkt
 

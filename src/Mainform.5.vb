@@ -8,13 +8,14 @@ Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
 
 #Region "Focus Button Events"
-    Private Sub B_FocusSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_FocusSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_FocusSave.Click
         '## Fokuspunkt abspeichern ##
         Dim sync As Boolean = False
         Dim itm As Integer
         Dim itmp As Integer
         Dim focp As FormFokuspunkt = New FormFokuspunkt()
         Dim dret As DialogResult
+        Dim synced As ListViewItem = Nothing
         SetColor(focp)
         ClLang.UiTranslate(focp)
         Try
@@ -54,6 +55,7 @@ Partial Public Class Mainform
                 focp.B_Ok.Focus()
                 dret = focp.ShowDialog()
                 If dret = DialogResult.OK Then
+                    synced = LV_Fokuspunkte.Items(itm)
                     LV_Fokuspunkte.Items(itm).SubItems(5).Text = focp.TB_Bemerkung.Text
                     LV_Fokuspunkte.Items(itm).SubItems(4).Text = focp.TB_Position.Text
                     LV_Fokuspunkte.Items(itm).Text = num2lvi(CType(CurrentFocus.ToString, Double))
@@ -66,10 +68,12 @@ Partial Public Class Mainform
         LV_Fokuspunkte.Sorting = System.Windows.Forms.SortOrder.None
         LV_Fokuspunkte.Sorting = System.Windows.Forms.SortOrder.Ascending
         LV_Fokuspunkte.Sort()
+        ' The new position can move the synced row, so SyncItem follows it.
+        If synced IsNot Nothing Then My.Settings.SyncItem = synced.Index
         FocusTimeFocus()
     End Sub
 
-    Private Sub B_FocusSaveNew(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_FocusSaveNew(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_FocusSaveAs.Click
         Dim itm As ListViewItem
         Dim focp As FormFokuspunkt = New FormFokuspunkt()
         Dim itmp As Integer
@@ -114,7 +118,6 @@ Partial Public Class Mainform
             itm = New ListViewItem
             itm.Text = num2lvi(CurrentFocus)
             itm.BackColor = My.Settings.Colorsync
-            My.Settings.SyncItem = itm.Index
             TSS_Synchro.Enabled = True
             itm.SubItems.Add(focp.TB_Okular.Text)
             itm.SubItems.Add(focp.TB_Adapter.Text)
@@ -122,6 +125,7 @@ Partial Public Class Mainform
             itm.SubItems.Add(focp.TB_Position.Text)
             itm.SubItems.Add(focp.TB_Bemerkung.Text)
             LV_Fokuspunkte.Items.Add(itm)
+            My.Settings.SyncItem = itm.Index
             EmptyListEnable(True)
             Dataloss = True
             TSS_Message.Text = focp.TB_Okular.Text + " " + ClLang.Text("Aufgenommen")
@@ -149,7 +153,7 @@ Partial Public Class Mainform
         End If
     End Sub
 
-    Private Sub Timerfocus_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs)
+    Private Sub Timerfocus_Elapsed(ByVal sender As System.Object, ByVal e As System.Timers.ElapsedEventArgs) Handles TimerFocus.Elapsed
         Timerfocus_stop(1)
     End Sub
 
@@ -341,7 +345,7 @@ Partial Public Class Mainform
         Catch err As Exception
         End Try
     End Sub
-    Private Sub B_FocusOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_FocusOut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_FocusOut.Click
         focus_out()
 
     End Sub
@@ -410,7 +414,7 @@ Partial Public Class Mainform
         FocusTimeFocus()
     End Sub
 
-    Private Sub B_FocusIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub B_FocusIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_FocusIn.Click
         focus_in()
     End Sub
 
@@ -648,7 +652,7 @@ Partial Public Class Mainform
         End If
     End Sub
 
-    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerFocusProgress.Tick
         If TimerFocus.Enabled Then
             ' Percent of the run elapsed. Example: 250 ms of 500 gives 50.
             PB_Focus.Value = CType(Math.Min(100, (DateTime.Now - StartTime).TotalMilliseconds / TimerFocus.Interval * 100), Integer)
