@@ -519,7 +519,9 @@ Partial Public Class FormWebcam
         ' taken from filename.
         If Not OpenFileDialog.FileName = String.Empty Then
             Dim Path As String
-            Path = System.IO.Path.GetDirectoryName(OpenFileDialog.FileName) & "\"
+            ' Without a separator added, the names come back as OpenFileDialog writes them; Mono
+            ' returned "dir\/name" for "dir\", which the search below never found.
+            Path = System.IO.Path.GetDirectoryName(OpenFileDialog.FileName)
             Dim pattern As String = "*" & System.IO.Path.GetExtension(filename)
             Filenames = System.IO.Directory.GetFiles(Path, pattern)
             FilenamesSort()
