@@ -5,7 +5,8 @@ Imports System.Drawing.Imaging
 ''' Dialogs.AnswerFile. Each test leaves the shared FormWebcam as it found it.
 ''' </summary>
 Public Class FormWebcamTests
-    Private Shared ReadOnly StandIn As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/bin/Fremdprogramm.exe"))
+    Private Shared ReadOnly Here As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../.."))
+    Private Shared ReadOnly StandIn As String = Path.Combine(Here, "../../stubs/bin/Fremdprogramm.exe")
     Private Shared ReadOnly Formats As New Dictionary(Of String, ImageFormat) From {{".png", ImageFormat.Png}, {".jpg", ImageFormat.Jpeg}, {".bmp", ImageFormat.Bmp}, {".tif", ImageFormat.Tiff}}
 
     ''' <summary>The picture window; call inside Ui.Run.</summary>
@@ -103,7 +104,9 @@ Public Class FormWebcamTests
     <Fact>
     Public Sub SpeichernWritesTheOpenedTiffAndSpeichernUnterEachFormatThatOpensAgain()
         Dim Folder = NewFolder()
-        Dim Bild = Picture(Path.Combine(Folder, "m31.tif"), 64, 48, 40)
+        ' A TIFF as other programs write it, with the tags that Mono's GDI+ failed to save again.
+        Dim Bild = Path.Combine(Folder, "m31.tif")
+        File.Copy(Path.Combine(Here, "Stern.tif"), Bild)
         File.SetLastWriteTime(Bild, #1/1/2000#)
         Ui.Main()
         Ui.Run(Sub()
