@@ -237,7 +237,7 @@ Partial Public Class Mainform
 
     Private Sub Timerfocus_start()
         TSS_ITime.Text = String.Empty
-        If MWebcam.Checked = False Or TimerFocus.Interval > 1000 Then
+        If MWebcam.Checked = False Or TimerFocus.Interval >= 1000 Then
             TimerFocus.Stop()
             TimerFocus.Start()
         End If

@@ -282,12 +282,13 @@ Public Class MainformTests
         Assert.Equal(Row(2048, "Plossl 25"), File.ReadAllLines(Name)(3))
     End Sub
 
-    ''' <summary>With the end stop on, a pulse past the outermost point is cut to end on it.</summary>
+    ''' <summary>With the end stop on, a pulse past the outermost point is cut to end on it; the
+    ''' cut run of exactly 1000 ms is ended by TimerFocus too.</summary>
     <Fact>
     Public Sub AMoveOutIsCutAtTheEndStopAndSyncsTheOutermostRow()
         Dim Form = Ui.Main()
         Ui.Run(Sub()
-                   OpenList(Form, Row(0, "Plossl 25"), Row(500, "Ortho 9"), Row(1600, "Nagler 5"))
+                   OpenList(Form, Row(0, "Plossl 25"), Row(500, "Ortho 9"), Row(1500, "Nagler 5"))
                    Sync(Form, "Ortho 9")
                    Form.MAnschlag.Checked = True
                    StartMove(Form, Form.B_FocusOut)
@@ -295,7 +296,7 @@ Public Class MainformTests
         Ui.Wait(2000)
         Dim Message = Ui.Run(Function() Form.TSS_Message.Text)
         Ui.Run(Sub() Form.MAnschlag.Checked = False)
-        Assert.Equal({Form.ClLang.Text("AnschlagErreicht"), Ms(1600)}, {Message, Form.TB_Focusposition.Text})
+        Assert.Equal({Form.ClLang.Text("AnschlagErreicht"), Ms(1500)}, {Message, Form.TB_Focusposition.Text})
         Assert.Equal("Nagler 5", Form.LV_Fokuspunkte.Items(Fokuspokus.My.MySettings.Default.SyncItem).SubItems(1).Text)
     End Sub
 
