@@ -243,4 +243,28 @@ Public Class DeviceTests
         Ui.Wait(300)
         Assert.Equal(0, Fokuspokus.Mainform.Inp(&H378) And 2)
     End Sub
+
+    <Fact>
+    Public Sub DslrShutterOnTheMountPortSendsTheShutterCommands()
+        Dim Settings = Fokuspokus.My.MySettings.Default
+        Using Mount As New Mount
+            Dim Form = Mount.Connect()
+            Try
+                Ui.Run(Sub()
+                           Settings.DslrPort = "COM1"
+                           Settings.DslrComPortMode = 1
+                           Form.Tabstrip.SelectedTab = Form.TPDslr
+                           Form.BDslrSerieStart.PerformClick()
+                           Form.BDslrSerieStart.PerformClick()
+                       End Sub)
+                Assert.Contains("shutter on", Mount.WaitFor("#>R"))
+                Assert.Contains("shutter off", Mount.WaitFor("#<R"))
+            Finally
+                Ui.Run(Sub()
+                           Settings.DslrPort = "LPT1(0378)"
+                           Settings.DslrComPortMode = 0
+                       End Sub)
+            End Try
+        End Using
+    End Sub
 End Class
