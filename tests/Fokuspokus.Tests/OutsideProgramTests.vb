@@ -40,7 +40,8 @@ Public Class OutsideProgramTests
         For i = 1 To 100
             Ui.Wait(200)
             Title = Run("exiftool", "-s3 -ImageDescription """ & Raw & """")
-            If Title <> "" Then Exit For
+            ' The title can be written before the picture is shown, so both are awaited.
+            If Title <> "" AndAlso Ui.Run(Function() Webcam.Text.EndsWith("M13.pef")) Then Exit For
         Next
         Ui.Run(Sub()
                    Webcam.FileSystemWatcher.EnableRaisingEvents = False
