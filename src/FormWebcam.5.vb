@@ -365,8 +365,8 @@ Partial Public Class FormWebcam
         TempFile = GetShortPathname(TempFile)
         ' TempTiff must match the name dcraw gives its output: the input name with its extension
         ' replaced. Len - 3 drops a three-character extension and keeps the dot, so "IMG_00~1.CR2"
-        ' becomes "IMG_00~1.Tiff".
-        TempTiff = Mid(TempFile, 1, Len(TempFile) - 3) & "Tiff"
+        ' becomes "IMG_00~1.tiff".
+        TempTiff = Mid(TempFile, 1, Len(TempFile) - 3) & "tiff"
 
         PrDcraw.StartInfo.Arguments = My.Settings.Dcraw & " " & """" + TempFile + """"
 

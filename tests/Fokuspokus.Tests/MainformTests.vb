@@ -137,8 +137,9 @@ Public Class MainformTests
                                             End Sub)
                    Form.OptionenToolStripMenuItem.PerformClick()
                    Assert.Equal("500 ms = 0,2 Skt", Form.UmrechnungsTip.Text)
-                   Fokuspokus.My.MySettings.Default.Reload()
-                   Assert.Equal(1500D, Fokuspokus.My.MySettings.Default.Brennweite)
+                   ' OK saved it in the file that the next start reads.
+                   Dim Next_ = File.ReadAllLines(Form.ClSettings.SettingsFileName)
+                   Assert.Equal("1500", Next_(Array.IndexOf(Next_, "Brennweite") + 1))
                    AnswerFile(Saved)
                    Form.mSettingsLoad.PerformClick()
                End Sub)

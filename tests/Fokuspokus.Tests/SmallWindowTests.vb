@@ -50,6 +50,8 @@ Public Class SmallWindowTests
                                         End Sub)
                    Form.MLog.PerformClick()
                    Form.FokuspokusDataDirectory = Saved
+                   ' The log book's rows belong to the other folder; later tests log to the data folder.
+                   Fokuspokus.My.MyProject.Forms.FormLog.DgvLog.Rows.Clear()
                    If Failure IsNot Nothing Then Throw Failure
                End Sub)
     End Sub

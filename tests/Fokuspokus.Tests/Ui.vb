@@ -46,6 +46,11 @@ Public Module Ui
             Dim Loop_ As New Thread(
                 Sub()
                     Fokuspokus.My.MySettings.Default.Reset()
+                    ' Mono saves a setting that holds its default and was never read as "", and
+                    ' reads that back after a save, so each is read once here.
+                    For Each Setting As Configuration.SettingsProperty In Fokuspokus.My.MySettings.Default.Properties
+                        Dim Value = Fokuspokus.My.MySettings.Default(Setting.Name)
+                    Next
                     AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
                     Host = New Control
                     Host.CreateControl()
