@@ -201,7 +201,6 @@ Public Class FormWebcamTests
         Ui.Run(Sub()
                    Fokuspokus.My.MySettings.Default.ProgDslr = Path.Combine(NewFolder(), "fehlt.exe")
                    Fokuspokus.My.MySettings.Default.DslrOrdner = NewFolder()
-                   ' A program path is set, because Mono saves a setting that still holds its default as "".
                    Fokuspokus.My.MySettings.Default.ProgWebcam = Path.Combine(NewFolder(), "fehlt.exe")
                    Fokuspokus.My.MySettings.Default.Webcamordner = Path.Combine(NewFolder(), "fehlt")
                    Ui.Messages.Clear()

@@ -9,4 +9,15 @@ Public Class StartTests
                    Assert.Equal(Form.Top, Webcam.Top)
                End Sub)
     End Sub
+
+    ''' <summary>ClSettings.Load saves My.Settings at each start, before most settings are read.</summary>
+    <Fact>
+    Public Sub ASettingNeverReadBeforeASaveKeepsItsDefault()
+        Ui.Run(Sub()
+                   Dim Settings = Fokuspokus.My.MySettings.Default
+                   Dim Read = Settings.Filename
+                   Settings.Save()
+                   Assert.Equal("-d -T -a -b 0.2", Settings.Dcraw)
+               End Sub)
+    End Sub
 End Class

@@ -45,12 +45,17 @@ Public Module Ui
             Dim Ready As New ManualResetEvent(False)
             Dim Loop_ As New Thread(
                 Sub()
+                    ' Mono's settings provider reads the entry assembly's .config, and xunit's
+                    ' AppDomain has no entry assembly: it gets the domain's file, the program's
+                    ' app.config (see the test project).
+                    Dim Hidden = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+                    Dim Provider = Fokuspokus.My.MySettings.Default.Providers("LocalFileSettingsProvider")
+                    Dim Impl = Provider.GetType.GetField("impl", Hidden)?.GetValue(Provider)
+                    If Impl IsNot Nothing Then
+                        Impl.GetType.GetMethod("CreateExeMap", Hidden).Invoke(Impl, Nothing)
+                        Impl.GetType.GetField("exeMapCurrent", Hidden).GetValue(Impl).ExeConfigFilename = AppDomain.CurrentDomain.SetupInformation.ConfigurationFile
+                    End If
                     Fokuspokus.My.MySettings.Default.Reset()
-                    ' Mono saves a setting that holds its default and was never read as "", and
-                    ' reads that back after a save, so each is read once here.
-                    For Each Setting As Configuration.SettingsProperty In Fokuspokus.My.MySettings.Default.Properties
-                        Dim Value = Fokuspokus.My.MySettings.Default(Setting.Name)
-                    Next
                     AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
                     Host = New Control
                     Host.CreateControl()
