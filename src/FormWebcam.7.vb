@@ -370,10 +370,10 @@ Partial Public Class FormWebcam
         min2 = 1
 
         For c = x1 To x2
-            min1 = Min(e, img.GetPixel(c, y1).GetBrightness())
+            min1 = Min(min1, img.GetPixel(c, y1).GetBrightness())
         Next
         For c = x1 To x2
-            min2 = Min(e, img.GetPixel(c, y2).GetBrightness())
+            min2 = Min(min2, img.GetPixel(c, y2).GetBrightness())
         Next
         e = (min1 + min2) / 2
 
@@ -416,10 +416,10 @@ Partial Public Class FormWebcam
         min2 = 1
 
         For c = x1 To x2
-            min1 = Min(e, Lum(c, y1))
+            min1 = Min(min1, Lum(c, y1))
         Next
         For c = x1 To x2
-            min2 = Min(e, Lum(c, y2))
+            min2 = Min(min2, Lum(c, y2))
         Next
         e = (min1 + min2) / 2
 

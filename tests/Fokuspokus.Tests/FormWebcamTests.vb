@@ -214,4 +214,31 @@ Public Class FormWebcamTests
                    Assert.StartsWith(Form.ClLang.Text("ProblemKameraBeobachten"), Ui.Messages(1))
                End Sub)
     End Sub
+
+    ''' <summary>Guiding aktiv: each picture that the window takes is searched for the star near
+    ''' the target, the centre of a new picture size, and the distance is shown in pixels.</summary>
+    <Fact>
+    Public Sub GuidingMeasuresASaturatedStarAtTheCentreOfItsDisc()
+        Dim Bild = Path.Combine(NewFolder(), "guide.png")
+        ' A saturated star, a flat white disc 7 pixels wide around 165,117; the target is 160,120.
+        Using Bmp As New Bitmap(320, 240, PixelFormat.Format24bppRgb)
+            For x = 161 To 169
+                For y = 113 To 121
+                    If (x - 165) ^ 2 + (y - 117) ^ 2 < 3.5 ^ 2 Then Bmp.SetPixel(x, y, Color.White)
+                Next
+            Next
+            Bmp.Save(Bild, ImageFormat.Png)
+        End Using
+        Dim Form = Ui.Main()
+        Ui.Run(Sub()
+                   Form.CbGuideExact.Checked = True
+                   Try
+                       Open(Bild)
+                       Assert.InRange(CDbl(Webcam.TssGuideRa.Text.Trim("G"c, "X"c, ":"c, "p"c, "x"c)), -5.5, -4.5)
+                       Assert.InRange(CDbl(Webcam.TssGuideDec.Text.Trim("G"c, "Y"c, ":"c, "p"c, "x"c)), 2.5, 3.5)
+                   Finally
+                       Form.CbGuideExact.Checked = False
+                   End Try
+               End Sub)
+    End Sub
 End Class
