@@ -275,6 +275,8 @@ Partial Public Class Mainform
         B_GuideStop.Focus
         PanelGuide.BorderStyle = BorderStyle.Fixed3D
         PanelFocus.BorderStyle = BorderStyle.None
+        PanelGuide.SendToBack
+        PanelFocus.SendToBack
     End Sub
 
 #End Region 'Guiding
@@ -286,6 +288,8 @@ Partial Public Class Mainform
         N_Focustime.Focus        
         PanelGuide.BorderStyle = BorderStyle.None
         PanelFocus.BorderStyle = BorderStyle.Fixed3D
+        PanelGuide.SendToBack
+        PanelFocus.SendToBack
     End Sub
 
 #End Region 'Focus

@@ -372,6 +372,8 @@ Partial Public Class Mainform
     Private Sub B_GuideStop_PreviewKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.PreviewKeyDownEventArgs) Handles B_GuideStop.PreviewKeyDown, B_E.PreviewKeyDown, B_W.PreviewKeyDown, B_S.PreviewKeyDown, B_N.PreviewKeyDown
         B_Guide_init()
         B_GuideStop.Focus()
+        ' Arrow keys are input keys here, so no arrow-key navigation moves the focus on from Stop.
+        e.IsInputKey = e.KeyCode >= Keys.Left And e.KeyCode <= Keys.Down
         Select Case e.KeyCode
             ' Up guides north, Down south, Left east and Right west.
             Case Keys.Up
