@@ -229,6 +229,18 @@ Public Class DeviceTests
         End Using
     End Sub
 
+    ''' <summary>After Stopp the series runs out through its save pause; with the shortest pause
+    ''' it ends in this test, not in a later one.</summary>
+    Private Shared Sub RunOut(ByVal Form As Fokuspokus.Mainform)
+        Dim Pause = Ui.Run(Function() Form.NDslrSaveTime.Value)
+        Ui.Run(Sub() Form.NDslrSaveTime.Value = Form.NDslrSaveTime.Minimum)
+        For i = 1 To 50
+            Ui.Wait(100)
+            If Ui.Run(Function() Form.TSS_Message.Text = Form.ClLang.Text("DslrBeendet")) Then Exit For
+        Next
+        Ui.Run(Sub() Form.NDslrSaveTime.Value = Pause)
+    End Sub
+
     <Fact>
     Public Sub DslrSeriesSwitchesTheShutterPinOnTheParallelPort()
         Dim Form = Ui.Main()
@@ -242,6 +254,7 @@ Public Class DeviceTests
                End Sub)
         Ui.Wait(300)
         Assert.Equal(0, Fokuspokus.Mainform.Inp(&H378) And 2)
+        RunOut(Form)
     End Sub
 
     <Fact>
@@ -259,6 +272,7 @@ Public Class DeviceTests
                        End Sub)
                 Assert.Contains("shutter on", Mount.WaitFor("#>R"))
                 Assert.Contains("shutter off", Mount.WaitFor("#<R"))
+                RunOut(Form)
             Finally
                 Ui.Run(Sub()
                            Settings.DslrPort = "LPT1(0378)"

@@ -3,11 +3,16 @@
 ''' so the Ui.Run that opens one waits until it is closed. Call inside Ui.Run.
 ''' </summary>
 Friend Module Dialogs
+    ''' <summary>A file dialog (DialogForm) is left three ticks first: Mono's file dialog deadlocks
+    ''' when it closes while it still hands the thumbnails of its folder's pictures to its list.</summary>
     Public Sub WhenShown(ByVal Kind As String, ByVal Act As Action(Of Form))
         Dim Timer As New Windows.Forms.Timer With {.Interval = 100}
+        Dim Ticks = 0
         AddHandler Timer.Tick, Sub()
                                    Dim Dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.GetType.Name = Kind And f.Visible)
                                    If Dialog Is Nothing Then Return
+                                   Ticks += 1
+                                   If Kind = "DialogForm" And Ticks < 3 Then Return
                                    Timer.Dispose()
                                    Act(Dialog)
                                End Sub
