@@ -15,6 +15,7 @@ Public Class StartTests
     Public Sub ASettingNeverReadBeforeASaveKeepsItsDefault()
         Ui.Run(Sub()
                    Dim Settings = Fokuspokus.My.MySettings.Default
+                   ' One setting read loads all of them, as the start does; Dcraw is not read.
                    Dim Read = Settings.Filename
                    Settings.Save()
                    Assert.Equal("-d -T -a -b 0.2", Settings.Dcraw)
