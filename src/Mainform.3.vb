@@ -15,11 +15,11 @@ Partial Public Class Mainform
         ' If loading fails, the start goes on with the current settings.
         Try : ClSettings.Load() : Catch oErr As Exception : End Try
 
-        fillCbGuideSpeed()
-        fillCbTrackSpeed()
-
         ' ClLang must exist before TranslateForms and every ClLang.Text call below.
         ClLang = New ClLangu(My.Settings.Language, ClLangu.Language.de, "")
+
+        fillCbGuideSpeed()
+        fillCbTrackSpeed()
 
         Try : TranslateForms() : Catch oErr As Exception : End Try
 
