@@ -59,8 +59,9 @@ Public Class ClBmpEdit
         bmp24 = Bmp2RGB24(bmp)
         srcData = bmp24.LockBits(rec, ImageLockMode.ReadOnly, bmp24.PixelFormat)
         srcScan0 = srcData.Scan0
+        Len = srcData.Stride * bmp24.Height
         ReDim BmpArr24(Len - 1)
-        Marshal.Copy(srcScan0, BmpArr24, 0, Len) 'copiert 3*w*h*8bit db in start adr 
+        Marshal.Copy(srcScan0, BmpArr24, 0, Len) 'copiert stride*h 8bit db in start adr 
         bmp24.UnlockBits(srcData)
         Return bmp24
     End Function
@@ -83,16 +84,18 @@ Public Class ClBmpEdit
         Len = BmpWidth * BmpHeight * 3 '*8bit d.h. 16bit, 3 pixel, w*h
         If From48RGB Then
             bmp = New Bitmap(BmpWidth, BmpHeight, PF48)
-            dstData = bmp.LockBits(rec, ImageLockMode.ReadOnly, bmp.PixelFormat)
+            dstData = bmp.LockBits(rec, ImageLockMode.WriteOnly, bmp.PixelFormat)
             dstScan0 = dstData.Scan0
             Marshal.Copy(BmpArr48, 0, dstScan0, Len) 'copiert 3*w*h *16bit db in start adr 
             bmp.UnlockBits(dstData)
-            Return Bmp2RGB24(bmp)
+            bmp3 = Bmp2RGB24(bmp)
+            bmp.Dispose()
+            Return bmp3
         Else
             bmp3 = New Bitmap(BmpWidth, BmpHeight, PF24)
-            dstData = bmp3.LockBits(rec, ImageLockMode.ReadOnly, bmp3.PixelFormat)
+            dstData = bmp3.LockBits(rec, ImageLockMode.WriteOnly, bmp3.PixelFormat)
             dstScan0 = dstData.Scan0
-            Marshal.Copy(BmpArr24, 0, dstScan0, Len) 'copiert 3*w*h 8bit db in start adr 
+            Marshal.Copy(BmpArr24, 0, dstScan0, BmpArr24.Length) 'copiert stride*h 8bit db in start adr 
             bmp3.UnlockBits(dstData)
             Return bmp3
         End If
@@ -114,7 +117,7 @@ Public Class ClBmpEdit
 
         Len = BmpWidth * BmpHeight * 3 '*16bit, 3 pixel, w*h
         bmp = New Bitmap(BmpWidth, BmpHeight, PF48)
-        dstData = bmp.LockBits(rec, ImageLockMode.ReadOnly, bmp.PixelFormat)
+        dstData = bmp.LockBits(rec, ImageLockMode.WriteOnly, bmp.PixelFormat)
         dstScan0 = dstData.Scan0
         Marshal.Copy(BmpArr48, 0, dstScan0, Len) 'copiert 3*w*h *16bit db in start adr 
         bmp.UnlockBits(dstData)
