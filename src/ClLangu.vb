@@ -241,14 +241,14 @@ Public Class ClLangu
         Try
             For x = 0 To ms.Items.Count - 1
                 TextTranslate(CurFormName & ms.Items.Item(x).Name & "Text", ms.Items.Item(x).Text)
-                DropdownItemsModify(CType(ms.Items.Item(x), ToolStripMenuItem))
+                If TypeOf ms.Items.Item(x) Is ToolStripMenuItem Then DropdownItemsModify(CType(ms.Items.Item(x), ToolStripMenuItem))
             Next
         Catch ex As Exception
         End Try
     End Sub
     Private Sub ComboBoxTranslate(ByVal box As ComboBox)
         For i As Integer = 0 To box.Items.Count - 1
-            Dim CurText As String = CType(box.Items(i), String)
+            Dim CurText As String = TryCast(box.Items(i), String)
             ' Items are keyed by position, e.g. box "cboMode" on form "Main", item 1, gives
             ' "MaincboModeBox1". Reordering items therefore changes their keys.
             TextTranslate(CurFormName & box.Name & "Box" & i.ToString, CurText)
@@ -364,7 +364,7 @@ Public Class ClLangu
         If value <> String.Empty Then
             For i As Integer = 1 To Len(value)
                 ' One ASCII letter is enough, so "12 kg" is translated while "-- / --" is not.
-                If Mid(value, i, 1) Like "[a-z,A-Z]" Then
+                If Mid(value, i, 1) Like "[a-zA-Z]" Then
                     ContainsAlpha = True
                     Exit For
                 End If
