@@ -9,7 +9,7 @@ Public Class ClMoonTrack
     ''' </summary>
     Private Const MinDist As Integer = 5                                    'ab dieser Distanz wird nachgeführt
     Private Const MoonSpeedCorr As Double = 1.0366009971575665
-    Dim MondknotenbezDat As Date = "2.1.2004"
+    Dim MondknotenbezDat As Date = New Date(2004, 1, 2)
     Dim MondknotenbezRek As Double = 2.5
     Dim Starttime As Date                                                   'Wann das letzte Mal das Steuersignal an den Motor gesandt wurde
     Dim MoonTrackActive As Boolean                                          'True damit die Nachführung den Motor steuert
@@ -198,7 +198,7 @@ Public Class ClMoonTrack
                         ' plus a tenth digit at column 79.
                         ra2 = Double.Parse(Mid(cline, 74, 4)) + (Double.Parse(Mid(cline, 79, 1)) / 10)
                         ' The tenth takes the sign of the whole part, so "-12" and "3" give -12.3.
-                        dec2 = Double.Parse(Mid(cline, 80, 5)) + (Math.Sign(Double.Parse(Mid(cline, 80, 5))) * Double.Parse(Mid(cline, 86, 1)) / 10)
+                        dec2 = Double.Parse(Mid(cline, 80, 5)) + (If(Mid(cline, 80, 5).Contains("-"), -1, 1) * Double.Parse(Mid(cline, 86, 1)) / 10)
 
                         Exit While
                     Catch ex As Exception
@@ -211,9 +211,9 @@ Public Class ClMoonTrack
             ' If the day column does not match, for example when the file is shorter than
             ' expected, EpRead stays False and Calc falls back to the approximation.
             If Integer.Parse(Mid(lastline, 5, 2)) = ReadDate.Day Then
-                EpRead = True
                 dRa = Double.Parse(Mid(lastline, 74, 4)) + (Double.Parse(Mid(lastline, 79, 1)) / 10)
-                dDec = Double.Parse(Mid(lastline, 80, 5)) + (Math.Sign(Double.Parse(Mid(lastline, 80, 5))) * Double.Parse(Mid(lastline, 86, 1)) / 10)
+                dDec = Double.Parse(Mid(lastline, 80, 5)) + (If(Mid(lastline, 80, 5).Contains("-"), -1, 1) * Double.Parse(Mid(lastline, 86, 1)) / 10)
+                EpRead = True
                 If dRa > 0 And ra2 > 0 Then
                     Dim dRaTag As Double : dRaTag = ra2 - dRa
                     Dim dDecTag As Double : dDecTag = dec2 - dDec
