@@ -11,7 +11,7 @@ Partial Public Class Mainform
         ' Recurse through all controls and set new back color.
         '... Exclude certain controls based on their type.
 
-        FormLog.DgvLog.BackColor = Color.Blue
+        FormLog.DgvLog.BackColor = backcolor
         ' Input controls take the middle colour; buttons, menus and grids are styled by their own
         ' helpers and their children are not visited here.
         If TypeOf control Is ComboBox Or TypeOf control Is TextBox Or TypeOf control Is NumericUpDown Or TypeOf control Is RichTextBox Or TypeOf control Is DateTimePicker Then
@@ -193,37 +193,42 @@ Partial Public Class Mainform
                 .Show()
             End With
         Else
+            If FormKamera2 IsNot Nothing Then FormKamera2.Close()
             FormKamera2 = Nothing
         End If
     End Sub
 
     Private Sub B_N_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles B_N.Paint
-        Dim pn As Pen = New Pen(CurForeColor, 1)
-        e.Graphics.DrawLine(pn, 21, 6, 21, 16)
-        e.Graphics.DrawLine(pn, 16, 11, 21, 6)
-        e.Graphics.DrawLine(pn, 21, 6, 26, 11)
+        Using pn As Pen = New Pen(CurForeColor, 1)
+            e.Graphics.DrawLine(pn, 21, 6, 21, 16)
+            e.Graphics.DrawLine(pn, 16, 11, 21, 6)
+            e.Graphics.DrawLine(pn, 21, 6, 26, 11)
+        End Using
     End Sub
 
     Private Sub B_S_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles B_S.Paint
-        Dim pn As Pen = New Pen(CurForeColor, 1)
-        e.Graphics.DrawLine(pn, 21, 6, 21, 16)
-        e.Graphics.DrawLine(pn, 16, 11, 21, 16)
-        e.Graphics.DrawLine(pn, 21, 16, 26, 11)
+        Using pn As Pen = New Pen(CurForeColor, 1)
+            e.Graphics.DrawLine(pn, 21, 6, 21, 16)
+            e.Graphics.DrawLine(pn, 16, 11, 21, 16)
+            e.Graphics.DrawLine(pn, 21, 16, 26, 11)
+        End Using
     End Sub
 
     Private Sub B_E_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles B_E.Paint
 
-        Dim pn As Pen = New Pen(CurForeColor, 1)
-        e.Graphics.DrawLine(pn, 16, 11, 26, 11)
-        e.Graphics.DrawLine(pn, 16, 11, 21, 6)
-        e.Graphics.DrawLine(pn, 16, 11, 21, 16)
+        Using pn As Pen = New Pen(CurForeColor, 1)
+            e.Graphics.DrawLine(pn, 16, 11, 26, 11)
+            e.Graphics.DrawLine(pn, 16, 11, 21, 6)
+            e.Graphics.DrawLine(pn, 16, 11, 21, 16)
+        End Using
     End Sub
 
     Private Sub B_W_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles B_W.Paint
-        Dim pn As Pen = New Pen(CurForeColor, 1)
-        e.Graphics.DrawLine(pn, 16, 11, 26, 11)
-        e.Graphics.DrawLine(pn, 26, 11, 21, 6)
-        e.Graphics.DrawLine(pn, 26, 11, 21, 16)
+        Using pn As Pen = New Pen(CurForeColor, 1)
+            e.Graphics.DrawLine(pn, 16, 11, 26, 11)
+            e.Graphics.DrawLine(pn, 26, 11, 21, 6)
+            e.Graphics.DrawLine(pn, 26, 11, 21, 16)
+        End Using
     End Sub
 
     Private Sub MPecAktiv_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MPecAktiv.CheckedChanged
