@@ -601,7 +601,7 @@ Partial Class FormOptions
         'TbDslr
         '
         Me.TbDslr.Location = New System.Drawing.Point(123, 16)
-        Me.TbDslr.MaxLength = 4
+        Me.TbDslr.MaxLength = 32767
         Me.TbDslr.Name = "TbDslr"
         Me.TbDslr.Size = New System.Drawing.Size(135, 20)
         Me.TbDslr.TabIndex = 1
@@ -609,7 +609,7 @@ Partial Class FormOptions
         'TbWebcam
         '
         Me.TbWebcam.Location = New System.Drawing.Point(123, 67)
-        Me.TbWebcam.MaxLength = 4
+        Me.TbWebcam.MaxLength = 32767
         Me.TbWebcam.Name = "TbWebcam"
         Me.TbWebcam.Size = New System.Drawing.Size(135, 20)
         Me.TbWebcam.TabIndex = 7
@@ -835,7 +835,7 @@ Partial Class FormOptions
         'TbWebcamOrdner
         '
         Me.TbWebcamOrdner.Location = New System.Drawing.Point(123, 91)
-        Me.TbWebcamOrdner.MaxLength = 4
+        Me.TbWebcamOrdner.MaxLength = 32767
         Me.TbWebcamOrdner.Name = "TbWebcamOrdner"
         Me.TbWebcamOrdner.Size = New System.Drawing.Size(135, 20)
         Me.TbWebcamOrdner.TabIndex = 10
@@ -852,7 +852,7 @@ Partial Class FormOptions
         'TbDslrOrdner
         '
         Me.TbDslrOrdner.Location = New System.Drawing.Point(123, 42)
-        Me.TbDslrOrdner.MaxLength = 4
+        Me.TbDslrOrdner.MaxLength = 32767
         Me.TbDslrOrdner.Name = "TbDslrOrdner"
         Me.TbDslrOrdner.Size = New System.Drawing.Size(135, 20)
         Me.TbDslrOrdner.TabIndex = 4
@@ -878,7 +878,7 @@ Partial Class FormOptions
         'TbPlanetarium
         '
         Me.TbPlanetarium.Location = New System.Drawing.Point(123, 117)
-        Me.TbPlanetarium.MaxLength = 4
+        Me.TbPlanetarium.MaxLength = 32767
         Me.TbPlanetarium.Name = "TbPlanetarium"
         Me.TbPlanetarium.Size = New System.Drawing.Size(135, 20)
         Me.TbPlanetarium.TabIndex = 13
