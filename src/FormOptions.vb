@@ -74,8 +74,8 @@ Public Class FormOptions
             SerialPort.PortName = newport    ' wenn port nicht vorhanden -> exception
             cbPort.Items.Add(newport)
          Catch ex As Exception      'solange die ports noch in Benutzung sind kann der Portname für den FormOptions serialport noch abgefragt werden
-            If SerialPort.PortName = Mainform.SerialPortMont.PortName And Mainform.SerialPortMont.IsOpen Then cbPort.Items.Add(SerialPort.PortName)
-            If SerialPort.PortName = Mainform.SerialPortDslr.PortName And Mainform.SerialPortDslr.IsOpen Then cbPort.Items.Add(SerialPort.PortName)
+            If newport = Mainform.SerialPortMont.PortName And Mainform.SerialPortMont.IsOpen Then cbPort.Items.Add(newport)
+            If newport = Mainform.SerialPortDslr.PortName And Mainform.SerialPortDslr.IsOpen Then cbPort.Items.Add(newport)
          End Try
       Next
       ' The LPT entries follow the COM ports, so their text always starts with "LPTn(" and the
@@ -249,7 +249,7 @@ Public Class FormOptions
       If CbPortLzb.Text = "LPTx" Then NPortAdrLzb.Enabled = True Else If CbPortLzb.Text.StartsWith("LPT") Then NPortAdrLzb.Value = (Val("&H" & Mid(CbPortLzb.Text, 6, 4) & "&")) : NPortAdrLzb.Enabled = False  'adresse aus combobox text adresse setzen
       If CbPortLzb.Text = String.Empty Then NPortAdrLzb.Value = 0  'adresse zurücksetzen
       If CbPortLzb.Text.StartsWith("COM") Then               ' bei com port 2 nicht benötigte pins disablen
-         NPortAdrLzb.Enabled = False
+         NPortAdrLzb.Value = 0 : NPortAdrLzb.Enabled = False
          LbPin2.Enabled = False : LbPin3.Enabled = False
          NPinLzbMode.Enabled = False : NPinLzb.Enabled = False
          CbLzbComExp.Enabled = True : CbLzbComModeOn.Enabled = True
