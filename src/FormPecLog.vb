@@ -17,7 +17,7 @@ Public Class FormPecLog
         SaveFileDialog.FileName = "Drift" & DateTime.Now.ToString("yyyy-MM-dd_HHmm") & "_Dec" & Mainform.DeklinationGrad.ToString(Mask2d)
 
         If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            My.Settings.Initialdirectory = SaveFileDialog.InitialDirectory
+            My.Settings.Initialdirectory = System.IO.Path.GetDirectoryName(SaveFileDialog.FileName)
             PecFilename = SaveFileDialog.FileName
         Else
             PecFilename = String.Empty
@@ -86,24 +86,28 @@ Public Class FormPecLog
 
     Private Sub SavePec()
         If PecLineI = 0 OrElse PecFilename = String.Empty Then Exit Sub
-        Dim writer As System.IO.StreamWriter = New System.IO.StreamWriter(PecFilename)
-        writer.WriteLine("Time, PEC Table, RA Error, DEC Error")
-        For i As Integer = 0 To PecLineI - 1
-            writer.WriteLine(PecLine(i))
-        Next
-        writer.Close()
-        ' The .log file takes the CSV's folder and base name. For example, Drift.csv gives
-        ' Drift.log.
-        Dim File2k3 As String = System.IO.Path.GetDirectoryName(PecFilename) & "\" & System.IO.Path.GetFileNameWithoutExtension(PecFilename) & ".log"
-        Dim writer2k3 As System.IO.StreamWriter = New System.IO.StreamWriter(File2k3)
-        writer2k3.WriteLine(Chr(34) & "Frame" & Chr(34) & "," & Chr(34) & "Time" & Chr(34) & "," & Chr(34) & "RA" & Chr(34) & "," & Chr(34) & "DEC" & Chr(34))
-        For i As Integer = 0 To PecLineI - 1
-            writer2k3.WriteLine(PecLineK3(i))
-        Next
-        writer2k3.Close()
+        Try
+            Using writer As System.IO.StreamWriter = New System.IO.StreamWriter(PecFilename)
+                writer.WriteLine("Time, PEC Table, RA Error, DEC Error")
+                For i As Integer = 0 To PecLineI - 1
+                    writer.WriteLine(PecLine(i))
+                Next
+            End Using
+            ' The .log file takes the CSV's folder and base name. For example, Drift.csv gives
+            ' Drift.log.
+            Dim File2k3 As String = System.IO.Path.GetDirectoryName(PecFilename) & "\" & System.IO.Path.GetFileNameWithoutExtension(PecFilename) & ".log"
+            Using writer2k3 As System.IO.StreamWriter = New System.IO.StreamWriter(File2k3)
+                writer2k3.WriteLine(Chr(34) & "Frame" & Chr(34) & "," & Chr(34) & "Time" & Chr(34) & "," & Chr(34) & "RA" & Chr(34) & "," & Chr(34) & "DEC" & Chr(34))
+                For i As Integer = 0 To PecLineI - 1
+                    writer2k3.WriteLine(PecLineK3(i))
+                Next
+            End Using
 
-        ' Resetting here means a later close or start does not write the same rows again.
-        PecLineI = 0
+            ' Resetting here means a later close or start does not write the same rows again.
+            PecLineI = 0
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString)
+        End Try
     End Sub
 
     Private Sub NPecIntervall_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NPecIntervall.ValueChanged

@@ -573,7 +573,7 @@ Partial Public Class Mainform
         SaveFileDialog.Title = SpeichernunterToolStripMenuItem.Text
         If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Save_File(SaveFileDialog.FileName)
-            My.Settings.Initialdirectory = SaveFileDialog.InitialDirectory
+            My.Settings.Initialdirectory = System.IO.Path.GetDirectoryName(SaveFileDialog.FileName)
         Else
             TSS_Message.Text = ClLang.Text("DateiNichtGesichert")
         End If
