@@ -289,6 +289,6 @@ Public Class FormTecInfo
 
     Private Sub NLzbPulse_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NLzbPulse.ValueChanged
         ' The value is taken as milliseconds; the range is 0 to 1000.
-        FormWebcam.TimerLzbPulse.Interval = CInt(NLzbPulse.Value)
+        FormWebcam.TimerLzbPulse.Interval = Math.Max(1, CInt(NLzbPulse.Value))
     End Sub
 End Class

@@ -164,6 +164,9 @@ Public Class SmallWindowTests
                    ' LPT1 (0378) of the DSLR: data bits D0 and D3 set.
                    Dim Bits = Info.DgvParallel.Rows(0).Cells.Cast(Of DataGridViewCell).Skip(2).Select(Function(c) c.Value).ToArray
                    Assert.Equal(New Object() {True, False, False, True, False, False, False, False}, Bits)
+                   ' 0 ms, the bottom of the pulse range, is taken.
+                   Info.NLzbPulse.Value = 0
+                   Info.NLzbPulse.Value = 50
                    Info.BtOk.PerformClick()
                End Sub)
     End Sub
