@@ -226,8 +226,8 @@ Partial Public Class FormWebcam
 
         PWebcam.AutoScrollPosition = Autoscroll
 
-        ' Searching is offered only at zoom 1 and while no file is open.
-        If Zoomvalue = 1 And OpenFileDialog.FileName = String.Empty Then
+        ' Searching is offered only at zoom 1, while no file is open and the mount's port is open.
+        If Zoomvalue = 1 And OpenFileDialog.FileName = String.Empty And Mainform.SerialPortMont.IsOpen Then
             MSuchen.Enabled = True
             MSuchenBeenden.Enabled = True
         Else
@@ -278,8 +278,8 @@ Partial Public Class FormWebcam
             If BBarlow.Checked = True Then
                 Barlow = My.Settings.Barlow
             End If
-            e.Graphics.DrawLine(New Pen(Brushes.Red, 1), 0, ym, 2 * xm, ym)
-            e.Graphics.DrawLine(New Pen(Brushes.Red, 1), xm, 0, xm, 2 * ym)
+            e.Graphics.DrawLine(Pens.Red, 0, ym, 2 * xm, ym)
+            e.Graphics.DrawLine(Pens.Red, xm, 0, xm, 2 * ym)
             Dim PenKreis = New Pen(Color.Red, 1)
             PenKreis.DashStyle = Drawing2D.DashStyle.Dash
             PenKreis.DashPattern = New Single() {25, 25}
@@ -302,6 +302,8 @@ Partial Public Class FormWebcam
                 e.Graphics.DrawString((Raster / Zoomvalue).ToString, oFont, Brushes.Red, xm, ym - CircleSizeY)
 
             Loop Until CircleSizeY >= ym
+            PenKreis.Dispose()
+            oFont.Dispose()
         End If
         'Kreis um Fadenkreuz--end
         If xm > 0 Or ym > 0 Then
@@ -313,6 +315,7 @@ Partial Public Class FormWebcam
             circlex = TargetX * Zoomvalue
             circley = TargetY * Zoomvalue
             e.Graphics.DrawEllipse(Pen5, circlex - circlesize, circley - circlesize, 2 * circlesize, 2 * circlesize)
+            Pen5.Dispose()
         End If
 
         'Star
@@ -324,6 +327,7 @@ Partial Public Class FormWebcam
                     circlex = StarX * Zoomvalue
                     circley = StarY * Zoomvalue
                     e.Graphics.DrawEllipse(Pen7, circlex - circlesize, circley - circlesize, 2 * circlesize, 2 * circlesize)
+                    Pen7.Dispose()
                 End If
                 ' Blue Rectangle Guidestar
                 Dim Pen9 = New Pen(Color.Blue, 1)
@@ -332,6 +336,7 @@ Partial Public Class FormWebcam
                 circlex = LStarX * Zoomvalue
                 circley = LStarY * Zoomvalue
                 e.Graphics.DrawRectangle(Pen9, circlex - circlesize, circley - circlesize, 2 * circlesize, 2 * circlesize)
+                Pen9.Dispose()
 
                 'Tolleranzbereich
                 If Mainform.CbGuideExact.Checked AndAlso (Mainform.NGuideTolRa.Value > 0 Or Mainform.NGuideTolDec.Value > 0) AndAlso (circlex > 0 Or circley > 0) Then
@@ -350,6 +355,7 @@ Partial Public Class FormWebcam
                     Else
                         e.Graphics.DrawRectangle(PenTol, circlex - TolY, circley - TolX, 2 * TolY, 2 * TolX)
                     End If
+                    PenTol.Dispose()
 
                 End If
             End If
@@ -372,6 +378,7 @@ Partial Public Class FormWebcam
 
                 ' The frame is 1 pixel larger than the enlargement so it encloses it completely.
                 e.Graphics.DrawRectangle(Pen6, ScrollbarHScrolledDistance, ScrollbarVScrolledDistance, 8 * halbeSeitenlänge + 1, 8 * halbeSeitenlänge + 1)
+                Pen6.Dispose()
 
             End If
         End If
