@@ -308,7 +308,7 @@ Partial Public Class FormWebcam
                     If (e.Button = Windows.Forms.MouseButtons.Right) Then
                         TargetX = e.X / Zoomvalue
                         TargetY = e.Y / Zoomvalue
-                        If Math.Abs(TargetX - PbWebcam.Width / 2) < 10 And Math.Abs(TargetY - PbWebcam.Height / 2) < 10 Then
+                        If Math.Abs(TargetX - PbWebcam.Width / 2 / Zoomvalue) < 10 And Math.Abs(TargetY - PbWebcam.Height / 2 / Zoomvalue) < 10 Then
                             TargetX = PbWebcam.Width / 2 / Zoomvalue
                             TargetY = PbWebcam.Height / 2 / Zoomvalue
                         End If
@@ -371,8 +371,8 @@ Partial Public Class FormWebcam
         If OpenFileDialog.InitialDirectory = String.Empty Then OpenFileDialog.InitialDirectory = FileIO.SpecialDirectories.MyDocuments
         If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             My.Settings.InitialdirectoryBMP = System.IO.Path.GetDirectoryName(OpenFileDialog.FileName)
-            OpenFile(OpenFileDialog.FileName)
             If MWebcam.Checked Then MWebcam.Checked = False
+            OpenFile(OpenFileDialog.FileName)
             If MBeobachten.Checked Then MBeobachten.Checked = False
         End If
     End Sub
@@ -430,8 +430,11 @@ Partial Public Class FormWebcam
 
                 Dim bmpStream As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Write)
                 Dim NeuesBild As Bitmap
-                NeuesBild = New Bitmap(bmpStream)
-                bmpStream.Close()
+                Try
+                    NeuesBild = New Bitmap(bmpStream)
+                Finally
+                    bmpStream.Close()
+                End Try
 
                 ' If the new image has the same size as the previous one, the scroll position is
                 ' kept; only a changed size recentres the view.
@@ -447,8 +450,11 @@ Partial Public Class FormWebcam
                     System.Threading.Thread.Sleep(5000)
                     Dim bmpStream As New System.IO.FileStream(filename, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.Write)
                     Dim NeuesBild As Bitmap
-                    NeuesBild = New Bitmap(bmpStream)
-                    bmpStream.Close()
+                    Try
+                        NeuesBild = New Bitmap(bmpStream)
+                    Finally
+                        bmpStream.Close()
+                    End Try
 
                     If Not BmpDisplay Is Nothing Then If BmpDisplay.Size = NeuesBild.Size Then NeuerAsAlter = False
                     BmpDisplay = NeuesBild
