@@ -497,9 +497,12 @@ Partial Public Class FormWebcam
 
         End If
 
-        PbWebcam.Cursor = New Cursor(Mainform.FokuspokusDirectory & "\CursorCross.cur")
+        If CursorCrossCache Is Nothing Then CursorCrossCache = New Cursor(Mainform.FokuspokusDirectory & "\CursorCross.cur")
+        PbWebcam.Cursor = CursorCrossCache
 
     End Sub
+
+    Private CursorCrossCache As Cursor
 
     Private Sub NPixel_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NPixel.ValueChanged
         PbWebcam.Invalidate()
