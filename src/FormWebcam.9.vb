@@ -212,8 +212,9 @@ Partial Public Class FormWebcam
 
     Private Sub PbWebcam_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
     Handles PbWebcam.MouseUp
-        ' A new cursor is loaded from the program directory on every mouse up.
-        Me.PbWebcam.Cursor = New Cursor(Mainform.FokuspokusDirectory & "\CursorCross.cur")
+        ' The cursor is loaded from the program directory once and reused on every mouse up.
+        If CursorCrossCache Is Nothing Then CursorCrossCache = New Cursor(Mainform.FokuspokusDirectory & "\CursorCross.cur")
+        Me.PbWebcam.Cursor = CursorCrossCache
     End Sub
 
     Private Sub MDeleteImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
@@ -238,12 +239,13 @@ Partial Public Class FormWebcam
         DeleteActive = False
     End Sub
 
+    <System.Runtime.InteropServices.StructLayout(System.Runtime.InteropServices.LayoutKind.Sequential, Pack:=1)>
     Private Structure SHFILEOPSTRUCT
         Dim hwnd As Int32
         Dim wFunc As Int32
         Dim pFrom As String
         Dim pTo As String
-        Dim fFlags As Int64
+        Dim fFlags As Int16
         Dim fAborted As Boolean
         Dim hNameMaps As Int32
         Dim sProgress As String
