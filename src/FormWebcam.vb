@@ -46,7 +46,7 @@ Partial Public Class FormWebcam
     ''' types picked at the call decide which declaration runs.
     ''' </summary>
     Private Declare Auto Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As System.IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
-    Private Declare Auto Function SendMessageS Lib "user32" Alias "SendMessageA" (ByVal hwnd As System.IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As String) As Integer
+    Private Declare Ansi Function SendMessageS Lib "user32" Alias "SendMessageA" (ByVal hwnd As System.IntPtr, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As String) As Integer
     ''' <summary>
     ''' With AsAny, lParam is marshalled according to the runtime type of the object passed, not a
     ''' fixed type.
