@@ -245,10 +245,14 @@ Partial Public Class Mainform
         Dim g As Graphics = e.Graphics
         ' Paints the separator in the colours of NeuToolStripMenuItem so it matches the menu
         ' items.
-        g.FillRectangle(New SolidBrush(NeuToolStripMenuItem.BackColor), e.ClipRectangle)
+        Using br As New SolidBrush(NeuToolStripMenuItem.BackColor)
+            g.FillRectangle(br, e.ClipRectangle)
+        End Using
         Dim lineX As Integer = 30
         Dim lineY As Integer = CInt(e.ClipRectangle.Height / 2)
-        g.DrawLine(New Pen(NeuToolStripMenuItem.ForeColor), lineX, lineY, e.ClipRectangle.Width, lineY)
+        Using p As New Pen(NeuToolStripMenuItem.ForeColor)
+            g.DrawLine(p, lineX, lineY, e.ClipRectangle.Width, lineY)
+        End Using
 
     End Sub
 
@@ -426,6 +430,7 @@ Partial Public Class Mainform
             gf.DrawLine(System.Drawing.Pens.Black, XGraph, 0, XGraph, GuideGraph.Height)
             GuideGraph.SetPixel(XGraph, CInt((GuideGraph.Height - 1) / 2), System.Drawing.Color.DarkGray)
         End If
+        gf.Dispose()
         ' Clamped to 0..Height-1 so SetPixel never gets a row outside the bitmap.
         y = Math.Min(Math.Max(ykorr, 0), GuideGraph.Height - 1)
         GuideGraph.SetPixel(XGraph, y, System.Drawing.Color.LightBlue)
@@ -454,6 +459,7 @@ Partial Public Class Mainform
 
     Private Sub InitGuideImage()
         ' Called again on every scale change, which discards points drawn at the old scale.
+        Dim oldGraph As System.Drawing.Bitmap = GuideGraph
         GuideGraph = New System.Drawing.Bitmap(Me.PbGuide.Width, Me.PbGuide.Height, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
         Dim gf As Graphics = System.Drawing.Graphics.FromImage(GuideGraph)
         gf.DrawLine(System.Drawing.Pens.Blue, 0, 0, 0, Me.GuideGraph.Height)
@@ -461,6 +467,8 @@ Partial Public Class Mainform
         Me.PbGuide.Image = Me.GuideGraph
         XGraph = 0
         gf.DrawLine(System.Drawing.Pens.DarkGray, 0, CInt((GuideGraph.Height - 1) / 2), Me.PbGuide.Width - 1, CInt((GuideGraph.Height - 1) / 2))
+        gf.Dispose()
+        If oldGraph IsNot Nothing Then oldGraph.Dispose()
     End Sub
 
     Private Sub NGuideSkala_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NGuideSkala.ValueChanged
