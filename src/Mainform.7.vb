@@ -381,7 +381,7 @@ Partial Public Class Mainform
                     ' N_GuidePulse limits.
                     Dim value As Double = CSng(N_GuideWidth.Value / (15 / GuideWidthInCam)) / NSpeedAbs * 1000
                     ' grenze noch nicht sicher eingestellt mit minumum und maximum
-                    value = Min(value + 0.5, CDbl(N_GuidePulse.Maximum))
+                    value = Min(value, CDbl(N_GuidePulse.Maximum))
                     value = Max(value, CDbl(N_GuidePulse.Minimum))
                     N_GuidePulse.Value = Int(value + 0.5)
                 End If
@@ -490,14 +490,16 @@ Partial Public Class Mainform
         Handles SerialPortMont.DataReceived
         Dim d As New myDelegate(AddressOf Lx200Answer)
 
-        ' DataReceived fires on a worker thread; Invoke runs Lx200Answer on the UI thread and
-        ' waits until it returns.
-        Tabstrip.Invoke(d, New Object() {})
+        ' DataReceived fires on a worker thread; BeginInvoke queues Lx200Answer on the UI thread
+        ' without waiting for it.
+        Tabstrip.BeginInvoke(d, New Object() {})
     End Sub
 
     Public Sub Lx200Answer()
         Dim serialread As String
         Dim readtotal As String
+
+        If Not SerialPortMont.IsOpen Then Exit Sub
 
 
         If Not Lx200Verbunden Then
@@ -557,7 +559,7 @@ Partial Public Class Mainform
                    Mid(serialread, 6, 1) = "." Then
                 Dim s As String
                 Rektaszension = Double.Parse(Mid(serialread, 1, 2)) + _
-                                Double.Parse(Mid(serialread, 4, 4)) / 600
+                                Double.Parse(Mid(serialread, 4, 4), System.Globalization.CultureInfo.InvariantCulture) / 60
 
                 s = Mid(serialread, 1, 7).Replace(":", "h")
                 FormWebcam.TssRektaszension.Text = "RA: " & s & "m"
@@ -566,7 +568,7 @@ Partial Public Class Mainform
                   And Mid(readtotal, 6, 1) = "." Then
                 Dim s As String
                 Rektaszension = Double.Parse(Mid(readtotal, 1, 2)) + _
-                                Double.Parse(Mid(readtotal, 4, 4)) / 600
+                                Double.Parse(Mid(readtotal, 4, 4), System.Globalization.CultureInfo.InvariantCulture) / 60
 
                 s = Mid(readtotal, 1, 7).Replace(":", "h")
                 FormWebcam.TssRektaszension.Text = "RA: " & s & "m"

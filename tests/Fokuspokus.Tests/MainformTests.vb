@@ -313,6 +313,12 @@ Public Class MainformTests
                    Form.N_GuidePulse.Value = 1000
                End Sub)
         Assert.Equal({5D, 1000D}, {Form.N_GuideWidth.Value, Form.N_GuidePulse.Value})
+        ' At 2x (15"/s) 32" take 2133.3 ms, rounded once.
+        Ui.Run(Sub()
+                   Form.CB_GuideSpeed.SelectedIndex = Fokuspokus.Mainform.GuideSpeedValue.x2
+                   Form.CmGuideWidth32.PerformClick()
+               End Sub)
+        Assert.Equal(2133D, Form.N_GuidePulse.Value)
     End Sub
 
     <Fact>
