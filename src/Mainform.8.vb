@@ -207,6 +207,7 @@ Partial Public Class Mainform
                 PrPlanetarium.Start
             Catch ex As Exception
                 MessageBox.Show(ClLang.Text("PlanetariumNichtGefunden") + " " + PrPlanetarium.StartInfo.FileName, ClLang.Text("Fehler"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Lx200_verbinden
                 ' Unchecking re-enters this handler through the Else branch, which tries Kill and
                 ' ignores any error.
                 MPlanetarium.Checked = False
@@ -600,7 +601,9 @@ Partial Public Class Mainform
         Dim i As Integer
         Try
             For i = 0 To ms.Items.Count - 1
-                DropdownItemsModify(CType(ms.Items(i), ToolStripMenuItem), backcolor, forecolor, midcolor)
+                If TypeOf ms.Items(i) Is ToolStripMenuItem
+                    DropdownItemsModify(CType(ms.Items(i), ToolStripMenuItem), backcolor, forecolor, midcolor)
+                End If
             Next 
         Catch ex As Exception
         End Try
