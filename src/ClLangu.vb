@@ -226,7 +226,7 @@ Public Class ClLangu
             End If
 
             If control.ContextMenuStrip IsNot Nothing Then
-                ContextMenuStripTranslate(CType(control.ContextMenuStrip, ContextMenuStrip))
+                ContextMenuStripTranslate(control.ContextMenuStrip)
             End If
         End If
         ' Recursion reaches controls nested in panels, group boxes and tab pages.

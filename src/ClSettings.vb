@@ -88,27 +88,27 @@ Public Class ClSettings
                             End Try
                         Case "System.Boolean"
                             Try
-                                My.Settings.Item(PropertyName) = CType(Boolean.Parse(PropertyValue), Boolean)
+                                My.Settings.Item(PropertyName) = Boolean.Parse(PropertyValue)
                             Catch ex As Exception
                             End Try
                         Case "System.Int32"
                             Try
-                                My.Settings.Item(PropertyName) = CType(Integer.Parse(PropertyValue), Integer)
+                                My.Settings.Item(PropertyName) = Integer.Parse(PropertyValue)
                             Catch ex As Exception
                             End Try
                         Case "System.Byte"
                             Try
-                                My.Settings.Item(PropertyName) = CType(Byte.Parse(PropertyValue), Byte)
+                                My.Settings.Item(PropertyName) = Byte.Parse(PropertyValue)
                             Catch ex As Exception
                             End Try
                         Case "System.Single"
                             Try
-                                My.Settings.Item(PropertyName) = CType(Single.Parse(PropertyValue), Single)
+                                My.Settings.Item(PropertyName) = Single.Parse(PropertyValue)
                             Catch ex As Exception
                             End Try
                         Case "System.Double"
                             Try
-                                My.Settings.Item(PropertyName) = CType(Double.Parse(PropertyValue), Double)
+                                My.Settings.Item(PropertyName) = Double.Parse(PropertyValue)
                             Catch ex As Exception
                             End Try
 
