@@ -180,7 +180,6 @@ Public Class ClMoonTrack
         Dim filename As String : filename = System.Environment.CurrentDirectory & "\" & "EpM" & ReadDate.Year.ToString & ".txt"
         Try
             Dim myReader As New System.IO.StreamReader(filename)                        'Die Datei wird in ihrer gesamtheit ohne Kontrolle gelesen
-            Dim tmp As String, sp As String
             ' After the loop, lastline holds this line and cline holds the next one, the following
             ' day used for interpolation.
             Dim required As Integer = ReadDate.DayOfYear + 3                            'die Einträge sind immer 3 Zeilen über dem jeweiligen Datum, demnach ist dies die Zeile die Ausgewertet werden muss

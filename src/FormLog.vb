@@ -229,7 +229,6 @@ Public Class FormLog
         If DgvLog.Tag <> String.Empty And CurrentLog <> String.Empty Then
             Try
                 Dim wr As New IO.StreamWriter(CurrentLog)
-                Dim lb As LogBookItem
                 Dim logline As String
                 ' The grid is sorted newest first, so rows are written from the bottom up. The
                 ' file then stays oldest first, like the appended rows.

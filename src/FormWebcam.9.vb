@@ -155,7 +155,7 @@ Partial Public Class FormWebcam
 
                 ' Stücke
 
-                Dim p, y As Integer
+                Dim y As Integer
                 Dim nMaximumBrightness As Integer = CInt(32767 / Math.Sqrt(32767))
                 Dim SqrtTabelle(32767) As Short
                 Dim upperbound As Object

@@ -185,7 +185,6 @@ Partial Public Class Mainform
         If MPlanetarium.Checked Then
 			SerialPortWritten = String.Empty
             PrPlanetarium.StartInfo.FileName = My.Settings.ProgPlanetarium
-			Dim ProgFileName As String = Path.GetFileName(PrPlanetarium.StartInfo.FileName)
 			' The file name comparison matches exactly these two spellings.
 			If Path.GetFileName(PrPlanetarium.StartInfo.FileName) = ("ciel.exe") Or Path.GetFileName(PrPlanetarium.StartInfo.FileName) = ("Ciel.exe") Then  
 				' Arguments are only built from the current position when this is not the first
