@@ -448,15 +448,15 @@ Partial Public Class Mainform
     ''' </summary>
     Private Sub DslrTime()
         TbDslrGbZeit.Text = TimeSerial(0, 0, NDslrTime.Value * NDslrPic.Value)
-        Dim aba As Integer = CType(NDslrTime.Value, Integer)
-        If CbDslrRausch.Checked = True Then aba = aba * 2
-        If CbDslrSpiegel.Checked = True Then aba = aba + 2
-        aba = CType(aba + NDslrSaveTime.Value, Integer)
-        DslrPicTime = aba
+        Dim CycleTime As Integer = CType(NDslrTime.Value, Integer)
+        If CbDslrRausch.Checked = True Then CycleTime = CycleTime * 2
+        If CbDslrSpiegel.Checked = True Then CycleTime = CycleTime + 2
+        CycleTime = CType(CycleTime + NDslrSaveTime.Value, Integer)
+        DslrPicTime = CycleTime
         ' The countdown is only reset while no dark-frame or save wait is running, so a settings
         ' change cannot restart a countdown in progress.
         If TimerDslrSave.Enabled = False And TimerDslrRausch.Enabled = False Then DslrPicTimeCD = DslrPicTime
-        TbDslrTotal.Text = TimeSerial(0, 0, aba * NDslrPic.Value)
+        TbDslrTotal.Text = TimeSerial(0, 0, CycleTime * NDslrPic.Value)
     End Sub
 
     Private Sub BDslrSerieStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BDslrSerieStart.Click

@@ -380,7 +380,7 @@ Public Class FormLog
 
     Private Sub CielStart()
         If DgvLog.SelectedRows.Count = 0 Then Exit Sub
-        Dim Ie As String = "-w 120.000 "
+        Dim FieldWidthArg As String = "-w 120.000 "
         Try
             ' Cells(7) is Foc, e.g. "1.250 mm" under German and "1,250 mm" under English formatting.
             ' The group separator is removed because Val reads "1.250" as 1.25 and "1,250" as 1;
@@ -390,15 +390,15 @@ Public Class FormLog
             ' A longer focal length gives a smaller -w value. 400 mm gives "-w 15.000". An empty
             ' Foc, as on stop rows, gives 0 and keeps 120. A missing Foc value falls into Catch
             ' and gives 30.
-            If Focus > 22.0! Then Ie = "-w 90.000 "
-            If Focus > 34.0! Then Ie = "-w 70.000 "
-            If Focus > 48.0! Then Ie = "-w 50.000 "
-            If Focus > 130.0! Then Ie = "-w 20.000 "
-            If Focus > 190.0! Then Ie = "-w 15.000 "
-            If Focus > 490.0! Then Ie = "-w 10.000 "
-            If Focus > 999.0! Then Ie = "-w 5.000 "
+            If Focus > 22.0! Then FieldWidthArg = "-w 90.000 "
+            If Focus > 34.0! Then FieldWidthArg = "-w 70.000 "
+            If Focus > 48.0! Then FieldWidthArg = "-w 50.000 "
+            If Focus > 130.0! Then FieldWidthArg = "-w 20.000 "
+            If Focus > 190.0! Then FieldWidthArg = "-w 15.000 "
+            If Focus > 490.0! Then FieldWidthArg = "-w 10.000 "
+            If Focus > 999.0! Then FieldWidthArg = "-w 5.000 "
         Catch ex As Exception
-            Ie = "-w 30.000 "
+            FieldWidthArg = "-w 30.000 "
         End Try
 
         PrPlanetarium.StartInfo.FileName = My.Settings.ProgPlanetarium
@@ -408,7 +408,7 @@ Public Class FormLog
             Dim Datum As String = DgvLog.SelectedRows(0).Cells(0).Value.ToString.Trim
             Datum = Datum.Replace(" ", "T")
             Datum = " -d " & Datum
-            PrPlanetarium.StartInfo.Arguments = Ie & DgvLog.SelectedRows(0).Cells("PoC").Value.ToString & Datum
+            PrPlanetarium.StartInfo.Arguments = FieldWidthArg & DgvLog.SelectedRows(0).Cells("PoC").Value.ToString & Datum
         End If
         PrPlanetarium.StartInfo.WorkingDirectory = System.IO.Path.GetDirectoryName(My.Settings.ProgPlanetarium)
         Try
@@ -485,32 +485,32 @@ Public Class FormLog
     Private Sub TsSkyMap_Click(sender As Object, e As EventArgs) Handles TsSkyMap.Click
         ' Rektaszension,Deklination,Brennweite,Kamera (Webcam/DSLR), (Topocentric Altitude bei Zeitdifferenz d sonst empty 0.)
         If DgvLog.SelectedRows.Count = 0 Then Exit Sub
-        Dim Ra As Double
         Dim De As Double
-        Dim ArLe As Integer
+        Dim Ra As Double
+        Dim ArStart As Integer
         Dim Focus As Single
 
         Dim Events As String = DgvLog.SelectedRows(0).Cells(7).Value.ToString.Replace(".", "").Replace(",", "")
         Focus = CSng(Val(Events))
 
-        Dim LoPo As String = DgvLog.SelectedRows(0).Cells("PoC").Value.ToString
-        ' For "-de 12.345 -ar 5.6789", "-ar" starts at 12. Ra = Mid(LoPo, 5, 6) = "12.345", the
-        ' value after -de, and De = Mid(LoPo, 16) = "5.6789", the value after -ar.
-        For Cn As Integer = 1 To Len(LoPo)
-            If Mid(LoPo, Cn, 3) = "-ar" Then
-                ArLe = Cn
+        Dim PositionText As String = DgvLog.SelectedRows(0).Cells("PoC").Value.ToString
+        ' For "-de 12.345 -ar 5.6789", "-ar" starts at 12. De = Mid(PositionText, 5, 6) =
+        ' "12.345", the value after -de, and Ra = Mid(PositionText, 16) = "5.6789", the value after -ar.
+        For Cn As Integer = 1 To Len(PositionText)
+            If Mid(PositionText, Cn, 3) = "-ar" Then
+                ArStart = Cn
                 Exit For
             End If
         Next
 
-        Ra = Val(Mid(LoPo, 5, ArLe - 6))
-        De = Val(Mid(LoPo, ArLe + 4))
+        De = Val(Mid(PositionText, 5, ArStart - 6))
+        Ra = Val(Mid(PositionText, ArStart + 4))
 
-        Dim Se As Boolean = False
+        Dim CameraUsed As Boolean = False
         If DgvLog.SelectedRows(0).Cells("Cam").Value.ToString = CameraWebcam Or DgvLog.SelectedRows(0).Cells("Cam").Value.ToString = CameraDslr Then
-            Se = True
+            CameraUsed = True
         End If
-        Mainform.SkyMapShow(De, Ra, Focus, Se)
+        Mainform.SkyMapShow(Ra, De, Focus, CameraUsed)
     End Sub
 
 #End Region

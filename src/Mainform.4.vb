@@ -405,21 +405,21 @@ Partial Public Class Mainform
     Private Sub Open_file(ByVal filename As String, ByVal savetext As String)
         Dim sr As StreamReader = New StreamReader(filename)
         Dim line As String
-        Dim ZZ As Integer
+        Dim LineNumber As Integer
         Dim Dataexist As Boolean
         Dim Dataset As ListViewItem
         Dim i As Integer
 
         Dataexist = False
-        ZZ = 0
+        LineNumber = 0
 
         LV_Fokuspunkte.BeginUpdate()
 
         Do While Not sr.EndOfStream
-            ZZ = ZZ + 1
+            LineNumber = LineNumber + 1
             Dataset = New ListViewItem
             line = sr.ReadLine
-            If ZZ = 1 Then
+            If LineNumber = 1 Then
                 ' The first line must start with FocusSpeedTag. Otherwise the method returns
                 ' before the current list is touched.
                 If Mid(line, 1, Len(FocusSpeedTag)) <> FocusSpeedTag Then
