@@ -262,14 +262,13 @@ Partial Public Class FormWebcam
             Try
                 '
                 OpStruct = New SHFILEOPSTRUCT
-                ' 3 is FO_DELETE and &H40 is FOF_ALLOWUNDO, so the file goes to the recycle bin
-                ' instead of being removed for good.
-                OpStruct.wFunc = 3
+                ' FOF_ALLOWUNDO sends the file to the recycle bin instead of removing it for good.
+                OpStruct.wFunc = FO_DELETE
                 ' pFrom is a list of paths ending in an extra null, so the single path needs two
                 ' terminating nulls.
                 OpStruct.pFrom = fullpath & vbNullChar & vbNullChar
                 OpStruct.pTo = vbNullChar & vbNullChar
-                OpStruct.fFlags = &H40
+                OpStruct.fFlags = FOF_ALLOWUNDO
                 Returnwert = SHFileOperation(OpStruct)
                 '
                 ' Checken, ob das löschen erfolgreich war
