@@ -497,12 +497,17 @@ Partial Public Class FormWebcam
 
         End If
 
-        If CursorCrossCache Is Nothing Then CursorCrossCache = New Cursor(Mainform.FokuspokusDirectory & "\CursorCross.cur")
-        PbWebcam.Cursor = CursorCrossCache
+        PbWebcam.Cursor = CursorCross()
 
     End Sub
 
     Private CursorCrossCache As Cursor
+
+    ''' <summary>The crosshair cursor, read from the program directory on first use.</summary>
+    Private Function CursorCross() As Cursor
+        If CursorCrossCache Is Nothing Then CursorCrossCache = New Cursor(Mainform.FokuspokusDirectory & "\CursorCross.cur")
+        Return CursorCrossCache
+    End Function
 
     Private Sub NPixel_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NPixel.ValueChanged
         PbWebcam.Invalidate()

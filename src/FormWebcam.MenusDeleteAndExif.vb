@@ -213,8 +213,7 @@ Partial Public Class FormWebcam
     Private Sub PbWebcam_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) _
     Handles PbWebcam.MouseUp
         ' The cursor is loaded from the program directory once and reused on every mouse up.
-        If CursorCrossCache Is Nothing Then CursorCrossCache = New Cursor(Mainform.FokuspokusDirectory & "\CursorCross.cur")
-        Me.PbWebcam.Cursor = CursorCrossCache
+        Me.PbWebcam.Cursor = CursorCross()
     End Sub
 
     Private Sub MDeleteImage_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _

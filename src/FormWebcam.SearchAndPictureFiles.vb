@@ -244,8 +244,7 @@ Partial Public Class FormWebcam
             ' A hand cursor means this click ends a drag-scroll, so the cursor is restored and the
             ' mount is not steered.
             If PbWebcam.Cursor Is Cursors.Hand Then
-                If CursorCrossCache Is Nothing Then CursorCrossCache = New Cursor(Mainform.FokuspokusDirectory & "\CursorCross.cur")
-                PbWebcam.Cursor = CursorCrossCache
+                PbWebcam.Cursor = CursorCross()
             Else
                 If e.X > 0 And e.Y > 0 Then
                     If (e.Button = Windows.Forms.MouseButtons.Left) Then
