@@ -495,7 +495,8 @@ Public Class FormLog
 
         Dim PositionText As String = DgvLog.SelectedRows(0).Cells("PoC").Value.ToString
         ' For "-de 12.345 -ar 5.6789", "-ar" starts at 12. De = Mid(PositionText, 5, 6) =
-        ' "12.345", the value after -de, and Ra = Mid(PositionText, 16) = "5.6789", the value after -ar.
+        ' "12.345", the value after -de, and Ra = Mid(PositionText, 16) = "5.6789", the value
+        ' after -ar.
         For Cn As Integer = 1 To Len(PositionText)
             If Mid(PositionText, Cn, 3) = "-ar" Then
                 ArStart = Cn

@@ -501,7 +501,6 @@ Partial Public Class Mainform
 
         If Not SerialPortMont.IsOpen Then Exit Sub
 
-
         If Not Lx200Verbunden Then
             TSS_Message.Text = ClLang.Text("Verbunden")
             BVerbinden.Image = My.Resources.connect
