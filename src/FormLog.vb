@@ -296,11 +296,11 @@ Public Class FormLog
                 Dim Filestream As New IO.FileStream(CStr(fullpath), IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.ReadWrite)
                 Dim Streamreader As New IO.StreamReader(Filestream)
 
-                DgvLog.Tag = String.Empty
                 If DgvLog.Rows.Count > 0 Then
                     WriteLog()
                     DgvLog.Rows.Clear()
                 End If
+                DgvLog.Tag = String.Empty
 
                 CurrentLog = fullpath
 

@@ -116,11 +116,17 @@ Public Class SmallWindowTests
         Dim Shown As String() = Nothing
         InLogBook(Folder, Sub(Log)
                               Listed = Directory.GetFiles(Folder, Log.OfdLog.Filter.Split("|"c)(1))
+                              ' The comment edited in this month's log is written before the other opens.
+                              Log.DgvLog.CurrentCell = Log.DgvLog.Rows(0).Cells("Com")
+                              Log.DgvLog.BeginEdit(True)
+                              Log.DgvLog.EditingControl.Text = "Bearbeitet"
+                              Log.DgvLog.EndEdit()
                               AnswerFile(Other)
                               Log.TsOpen.PerformClick()
                               Shown = Rows(Log).Append(Log.Text).ToArray
                           End Sub)
         Assert.Contains(Other, Listed)
+        Assert.Equal({"Dat2000-02-01 20:00:00", "ActStart", "ComBearbeitet"}, File.ReadAllLines(Path.Combine(Folder, MonthFile)))
         Assert.Equal({"Start Alt ", Fokuspokus.My.MyProject.Forms.Mainform.ClLang.Text("Logbuch") & ": Logbook_2000-01"}, Shown)
     End Sub
 
