@@ -504,10 +504,12 @@ Partial Public Class FormWebcam
 
                     Dim BytePixelRect As Rectangle = New Rectangle(0, 0, Display.Width, Display.Height)
 
-                    Dim total As Integer = Display.Width * Display.Height * 3
-
                     Dim bmdDisplay As BitmapData = Display.LockBits( _
                             BytePixelRect, ImageLockMode.ReadWrite, Display.PixelFormat)
+
+                    ' Rows are padded to Stride bytes. Dark has the same size and format, so
+                    ' the same Stride.
+                    Dim total As Integer = bmdDisplay.Stride * Display.Height
 
                     Dim p1 As IntPtr = bmdDisplay.Scan0
 
@@ -545,7 +547,7 @@ Partial Public Class FormWebcam
 
                         For t = 0 To x
 
-                            DarkPixel = ArrayPointer(t, y, 0, width)
+                            DarkPixel = ArrayPointer(t, y, 0, bmdDisplay.Stride)
 
                             n = PixelsDisplay(DarkPixel)
                             ' Negative differences clamp to 0. A dark pixel brighter than the
@@ -625,11 +627,11 @@ Partial Public Class FormWebcam
 
     End Sub
 
-    Private Function ArrayPointer(ByVal x As Integer, ByVal y As Integer, ByVal c As Byte, ByVal width As Integer)
+    Private Function ArrayPointer(ByVal x As Integer, ByVal y As Integer, ByVal c As Byte, ByVal stride As Integer)
 
         'c      0=Blue, 1=Green, 2=Red, 4Byte=Blue, 1=Green, 2=Red, 4Byte=Blue, .... "Zeilen"
 
-        ArrayPointer = 3 * (y * width + x) + c
+        ArrayPointer = y * stride + 3 * x + c
 
     End Function
 

@@ -84,13 +84,15 @@ Public Class FormWebcamTests
         Dim Folder = NewFolder()
         Dim Form = Ui.Main()
         Ui.Run(Sub()
-                   Dim Bild = Picture(Path.Combine(Folder, "m57.png"), 64, 48, 40)
+                   ' 63 pixels give rows of 189 bytes, padded to 192.
+                   Dim Bild = Picture(Path.Combine(Folder, "m57.png"), 63, 48, 40)
                    Open(Bild)
-                   AnswerFile(Picture(Path.Combine(Folder, "dunkel.png"), 64, 48, 30))
+                   AnswerFile(Picture(Path.Combine(Folder, "dunkel.png"), 63, 48, 30))
                    Webcam.MDunkelbildLaden.PerformClick()
                    Webcam.MDunkelbildabzugAktiv.PerformClick()
-                   ' 40 - 30 = 10, brightened by the curve 2n - n²/255 to 20.
-                   Assert.Equal(20, CType(Webcam.PbWebcam.Image, Bitmap).GetPixel(0, 0).R)
+                   ' 40 - 30 = 10, brightened by the curve 2n - n²/255 to 20, up to the last row.
+                   Dim Shown = CType(Webcam.PbWebcam.Image, Bitmap)
+                   Assert.Equal(New Byte() {20, 20}, {Shown.GetPixel(0, 0).R, Shown.GetPixel(62, 47).B})
                    AnswerFile(Picture(Path.Combine(Folder, "klein.png"), 32, 24, 30))
                    Webcam.MDunkelbildLaden.PerformClick()
                    Ui.Messages.Clear()
