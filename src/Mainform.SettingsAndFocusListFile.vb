@@ -415,60 +415,67 @@ Partial Public Class Mainform
 
         LV_Fokuspunkte.BeginUpdate()
 
-        Do While Not sr.EndOfStream
-            LineNumber = LineNumber + 1
-            Dataset = New ListViewItem
-            line = sr.ReadLine
-            If LineNumber = 1 Then
-                ' The first line must start with FocusSpeedTag. Otherwise the method returns
-                ' before the current list is touched.
-                If Mid(line, 1, Len(FocusSpeedTag)) <> FocusSpeedTag Then
-                    MessageBox.Show(ClLang.Text("MsgKeineOkulare"), ClLang.Text("Fehler"), MessageBoxButtons.OK, MessageBoxIcon.Error)
-                    LV_Fokuspunkte.EndUpdate()
-                    sr.Close()
-                    Exit Sub
+        Try
+            Do While Not sr.EndOfStream
+                LineNumber = LineNumber + 1
+                Dataset = New ListViewItem
+                line = sr.ReadLine
+                If LineNumber = 1 Then
+                    ' The first line must start with FocusSpeedTag. Otherwise the method returns
+                    ' before the current list is touched.
+                    If Mid(line, 1, Len(FocusSpeedTag)) <> FocusSpeedTag Then
+                        MessageBox.Show(ClLang.Text("MsgKeineOkulare"), ClLang.Text("Fehler"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        LV_Fokuspunkte.EndUpdate()
+                        sr.Close()
+                        Exit Sub
+                    End If
+
+                    'Bei Datei erster Zeile: Liste leeren, Fokusgeschwindigkeit aus der Datei lesen
+                    Dim Items As Integer = LV_Fokuspunkte.Items.Count - 1
+
+                    If i >= 0 Then
+                        For i = 0 To Items
+                            LV_Fokuspunkte.Items.RemoveAt(0)
+                            OpenFile = Nothing
+                        Next
+                    End If
+                    B_SyncFocus.Enabled = False
+                    B_GoFocus.Enabled = False
+                    ' Speed and hub are reset here so values from the previous list never carry over
+                    ' when the new file has no hub line.
+                    FocusSpeed = 0
+                    N_Hub.Value = N_Hub.Minimum
                 End If
+                ' A speed or hub value that does not parse, or a hub value outside N_Hub's range,
+                ' throws out of this method. The caller catches it and shows its file error.
+                If Mid(line, 1, Len(FocusSpeedTag)) = FocusSpeedTag Then 'und auch das Format beachten
+                    FocusSpeed = Double.Parse(Mid(line, (Len(FocusSpeedTag) + 1), Len(line) - Len(FocusSpeedTag)))
+                    TB_Speed.Text = FocusSpeed.ToString(SpeedMask)
 
-                'Bei Datei erster Zeile: Liste leeren, Fokusgeschwindigkeit aus der Datei lesen
-                Dim Items As Integer = LV_Fokuspunkte.Items.Count - 1
+                ElseIf Mid(line, 1, Len(HubTag)) = HubTag Then 'und auch das Format beachten
+                    N_Hub.Value = Decimal.Parse(Mid(line, (Len(HubTag) + 1), Len(line) - Len(HubTag)))
+                    TB_Speed.Text = FocusSpeed.ToString(SpeedMask)
 
-                If i >= 0 Then
-                    For i = 0 To Items
-                        LV_Fokuspunkte.Items.RemoveAt(0)
-                        OpenFile = Nothing
-                    Next
+                Else
+                    ' Each data line holds six fields of 20 characters, starting at columns 1, 21, 41,
+                    ' 61, 81 and 101, matching Save_File. Trailing blanks are trimmed.
+                    Dataset.Text = stringshort(Mid(line, 1, 20))
+                    Dataset.SubItems.Add(stringshort(Mid(line, 21, 20)))
+                    Dataset.SubItems.Add(stringshort(Mid(line, 41, 20)))
+                    Dataset.SubItems.Add(stringshort(Mid(line, 61, 20)))
+                    Dataset.SubItems.Add(stringshort(Mid(line, 81, 20)))
+                    Dataset.SubItems.Add(stringshort(Mid(line, 101, 20)))
+                    Dataexist = True
+                    LV_Fokuspunkte.Items.Add(Dataset)
+
                 End If
-                B_SyncFocus.Enabled = False
-                B_GoFocus.Enabled = False
-                ' Speed and hub are reset here so values from the previous list never carry over
-                ' when the new file has no hub line.
-                FocusSpeed = 0
-                N_Hub.Value = N_Hub.Minimum
-            End If
-            ' A speed or hub value that does not parse, or a hub value outside N_Hub's range,
-            ' throws out of this method. The caller catches it and shows its file error.
-            If Mid(line, 1, Len(FocusSpeedTag)) = FocusSpeedTag Then 'und auch das Format beachten
-                FocusSpeed = Double.Parse(Mid(line, (Len(FocusSpeedTag) + 1), Len(line) - Len(FocusSpeedTag)))
-                TB_Speed.Text = FocusSpeed.ToString(SpeedMask)
-
-            ElseIf Mid(line, 1, Len(HubTag)) = HubTag Then 'und auch das Format beachten
-                N_Hub.Value = Decimal.Parse(Mid(line, (Len(HubTag) + 1), Len(line) - Len(HubTag)))
-                TB_Speed.Text = FocusSpeed.ToString(SpeedMask)
-
-            Else
-                ' Each data line holds six fields of 20 characters, starting at columns 1, 21, 41,
-                ' 61, 81 and 101, matching Save_File. Trailing blanks are trimmed.
-                Dataset.Text = stringshort(Mid(line, 1, 20))
-                Dataset.SubItems.Add(stringshort(Mid(line, 21, 20)))
-                Dataset.SubItems.Add(stringshort(Mid(line, 41, 20)))
-                Dataset.SubItems.Add(stringshort(Mid(line, 61, 20)))
-                Dataset.SubItems.Add(stringshort(Mid(line, 81, 20)))
-                Dataset.SubItems.Add(stringshort(Mid(line, 101, 20)))
-                Dataexist = True
-                LV_Fokuspunkte.Items.Add(Dataset)
-
-            End If
-        Loop
+            Loop
+        Catch ex As Exception
+            ' The reader is closed and the list drawn again before the caller shows its error.
+            sr.Close()
+            LV_Fokuspunkte.EndUpdate()
+            Throw
+        End Try
 
         sr.Close()
         ' The ListView sorts by item text, which is the first field.

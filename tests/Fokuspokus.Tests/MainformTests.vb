@@ -322,16 +322,29 @@ Public Class MainformTests
     End Sub
 
     <Fact>
-    Public Sub AFileWithoutTheSpeedLineIsRefusedAndTheListKept()
+    Public Sub AFileWithoutTheSpeedLineIsRefusedAndOneWithABadHubLeavesTheListDrawn()
         Dim Form = Ui.Main()
         Dim Foreign = Path.Combine(NewFolder(), "fremd.txt")
         File.WriteAllLines(Foreign, {Row(0, "Fremd")})
+        Dim Broken = Path.Combine(NewFolder(), "kaputt.txt")
+        File.WriteAllLines(Broken, {"<Speed>3000", "<Hub>zwölf"})
+        Dim Colours As Integer
         Ui.Run(Sub()
                    OpenList(Form, Row(0, "Plossl 25"))
                    AnswerFile(Foreign)
                    Form.ÖffnenToolStripMenuItem.PerformClick()
+                   Assert.Equal({"Plossl 25 "}, Okulare(Form))
+                   AnswerFile(Broken)
+                   Form.ÖffnenToolStripMenuItem.PerformClick()
+                   ' The column titles are drawn again: Mono's list draws nothing while it is held by BeginUpdate.
+                   Dim Header As Control = GetType(ListView).GetField("header_control", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form.LV_Fokuspunkte)
+                   Using Bmp As New Bitmap(Header.Width, Header.Height)
+                       Header.DrawToBitmap(Bmp, New Rectangle(Point.Empty, Header.Size))
+                       Colours = Enumerable.Range(0, Bmp.Width * Bmp.Height).Select(Function(i) Bmp.GetPixel(i Mod Bmp.Width, i \ Bmp.Width)).Distinct.Count
+                   End Using
                End Sub)
         Assert.Contains(Form.ClLang.Text("MsgKeineOkulare"), Ui.Messages)
-        Assert.Equal({"Plossl 25 "}, Okulare(Form))
+        Assert.Contains(Form.ClLang.Text("DateiNichtVorhanden"), Ui.Messages)
+        Assert.InRange(Colours, 3, Integer.MaxValue)
     End Sub
 End Class
