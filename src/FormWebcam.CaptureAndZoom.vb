@@ -128,7 +128,7 @@ Partial Public Class FormWebcam
         End If
 
         ' A failed status query raises an error to the caller instead of returning the handle.
-        If SendMessage(hWndC, WM_CAP_GET_STATUS, Marshal.SizeOf(lCapStatus), lCapStatus) = False Then
+        If hWndC <> 0 AndAlso SendMessage(hWndC, WM_CAP_GET_STATUS, Marshal.SizeOf(lCapStatus), lCapStatus) = False Then
             Err.Raise(-1, "EDWCStream", "Unable to get Status")
         End If
 
