@@ -122,7 +122,9 @@ Partial Public Class FormWebcam
         ' exposure.
         If Not TimerLzbBel.Enabled Then
             Try
-                Dim Bmp24 = New Bitmap(CapturePicture(VideoHandle))
+                Dim Captured = CapturePicture(VideoHandle)
+                Dim Bmp24 = New Bitmap(Captured)
+                Captured.Dispose()
                 If My.Settings.WcRaw > 0 Then
                     Bmp24 = Mainform.ClBmpEd.Bmp2RGB24(Bmp24)
                     Mainform.ClBmpEd.PutBmp(Bmp24)
@@ -362,9 +364,9 @@ Partial Public Class FormWebcam
         Dim S2 As SubPix
 
         Dim x1 = Max(x - 3, 0)
-        Dim x2 = Min(x + 3, img.Width)
+        Dim x2 = Min(x + 3, img.Width - 1)
         Dim y1 = Max(y - 3, 0)
-        Dim y2 = Min(y + 3, img.Height)
+        Dim y2 = Min(y + 3, img.Height - 1)
         e = 1
         min1 = 1
         min2 = 1
